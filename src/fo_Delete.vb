@@ -60,45 +60,7 @@ Public Class fo_delete
             ui_func_sensor(g_ui_sensor_sel, i) = ui_buffer_usb_rx(i + 4)
         Next
 
-        Cmb_typ_sensor(g_ui_sensor_sel).Items.Clear()
-
-        If (g_ui_output_index < 4) Then
-
-            If (g_ui_output_sel > 0 And g_ui_output_sel < 30) Then
-                fo_sensor.f_set_sensor(g_ui_sensor_sel)
-            Else
-
-                If (g_ui_output_sel > 29 And g_ui_output_sel < 60) Then
-                    fo_switch.f_set_sensor(g_ui_sensor_sel)
-                Else
-
-                    If (g_ui_output_sel > 59 And g_ui_output_sel < 90) Then
-                        fo_thermostat.f_set_sensor(g_ui_sensor_sel)
-                    End If
-
-                End If
-
-            End If
-
-        Else
-
-            If (g_ui_output_sel > 89 And g_ui_output_sel < 150) Then
-                fo_thermostat.f_set_sensor(g_ui_sensor_sel)
-            Else
-
-                If (g_ui_output_sel > 149 And g_ui_output_sel < 180) Then
-                    fo_digital.f_set_sensor(g_ui_sensor_sel)
-                Else
-
-                    If (g_ui_output_sel > 179 And g_ui_output_sel < 210) Then
-                        fo_switch.f_set_sensor(g_ui_sensor_sel)
-                    End If
-
-                End If
-
-            End If
-
-        End If
+        f_set_sensor_row()
 
         ' The function byte for this output sits at output index plus 6; a match means the sensor
         ' is still bound, so its type stays locked.

@@ -134,6 +134,10 @@ Public Class fo_fan
         i = 22
     End Function
 
+    Function f_para_output_tab() As Integer
+        On Error Resume Next
+    End Function
+
     Function f_para_sensor_tab() As Integer
         On Error Resume Next
         Dim i As Integer

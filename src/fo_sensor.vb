@@ -482,6 +482,10 @@ Public Class fo_sensor
     ''' Adds the fifteen sensor rows to GroupBox2 and then sets each row's type list, buttons and
     ''' checkbox from the stored sensor data.
     ''' </summary>
+    Function f_para_output_tab() As Integer
+        On Error Resume Next
+    End Function
+
     Public Function f_para_sensor_tab() As Integer
         Dim Index As Integer
         On Error Resume Next

@@ -365,6 +365,57 @@ Module g_mo_func_output_sensor
 
     End Function
 
+    '--- Zeile des Sensors g_ui_sensor_sel im offenen Ausgangsfenster neu aufbauen ----------
+    Function f_set_sensor_row() As Integer
+
+        On Error Resume Next
+
+        Cmb_typ_sensor(g_ui_sensor_sel).Items.Clear()
+
+        If (g_ui_output_index < 4) Then
+
+            If (g_ui_output_sel > 0 And g_ui_output_sel < 20) Then
+                fo_sensor.f_set_sensor(g_ui_sensor_sel)
+            ElseIf (g_ui_output_sel > 19 And g_ui_output_sel < 30) Then
+                fo_fan.f_set_sensor(g_ui_sensor_sel)
+            Else
+
+                If (g_ui_output_sel > 29 And g_ui_output_sel < 60) Then
+                    fo_switch.f_set_sensor(g_ui_sensor_sel)
+                Else
+
+                    If (g_ui_output_sel > 59 And g_ui_output_sel < 90) Then
+                        fo_thermostat.f_set_sensor(g_ui_sensor_sel)
+                    End If
+
+                End If
+
+            End If
+
+        Else
+
+            If (g_ui_output_sel > 109 And g_ui_output_sel < 120) Then
+                fo_fan.f_set_sensor(g_ui_sensor_sel)
+            ElseIf (g_ui_output_sel > 89 And g_ui_output_sel < 150) Then
+                fo_thermostat.f_set_sensor(g_ui_sensor_sel)
+            Else
+
+                If (g_ui_output_sel > 149 And g_ui_output_sel < 180) Then
+                    fo_digital.f_set_sensor(g_ui_sensor_sel)
+                Else
+
+                    If (g_ui_output_sel > 179 And g_ui_output_sel < 210) Then
+                        fo_switch.f_set_sensor(g_ui_sensor_sel)
+                    End If
+
+                End If
+
+            End If
+
+        End If
+
+    End Function
+
     Private Sub GroupBoxBt_learn_sensor_Click(ByVal sender As Object, ByVal e As System.EventArgs)
 
         Dim sender_ui As Button
