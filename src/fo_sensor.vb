@@ -223,7 +223,6 @@ Public Class fo_sensor
 
         End If
 
-        MyBase.Finalize()
 
     End Sub
 
@@ -483,7 +482,254 @@ Public Class fo_sensor
     ''' checkbox from the stored sensor data.
     ''' </summary>
     Function f_para_output_tab() As Integer
+        Dim Index, Index2, ui_mode As Integer
+        Dim ui_own As Boolean
+        Dim ui_half As Decimal
         On Error Resume Next
+
+        ' Only flagged controls are copied into ui_check_output, so the flags are reset before
+        ' each build. Nothing else clears the range flags.
+        For Index = 0 To 24
+            g_mo_var.ui_check_output_exist(Index) = False
+        Next
+        For Index = 0 To 25
+            g_mo_var.ui_check_output_exist_range(Index) = False
+        Next
+
+        ' Stored bytes are used only when the record belongs to this function. Individual (5)
+        ' keeps its mode in slot 2: 0 = linear, any other value = five ranges in slots 4 to 18.
+        ui_own = (g_mo_var.ui_func_output(g_mo_var.g_ui_output_index, 0) = g_mo_var.g_ui_output_sel)
+        ui_mode = 0
+        If 5 = g_mo_var.g_ui_output_sel And ui_own And 0 <> g_mo_var.ui_func_output(g_mo_var.g_ui_output_index, 2) Then
+            ui_mode = 1
+        End If
+
+        ' Spannung / Sensor Ausfall: Ausgang
+        ' Entry 0 is stored as 32, entries 1 to 11 as 0 to 10 V in steps of 25.5.
+        Index = 1
+        g_mo_func_output_sensor.Lb_parameter_output(Index) = New Label
+        g_mo_func_output_sensor.Lb_parameter_output(Index).Name = Index.ToString
+        g_mo_func_output_sensor.Lb_parameter_output(Index).Text = g_mo_var.str_sensor_parameter(Index)
+        g_mo_func_output_sensor.Lb_parameter_output(Index).Location = New Point(15, 27)
+        g_mo_func_output_sensor.Lb_parameter_output(Index).Size = New Size(185, 20)
+
+        g_mo_func_output_sensor.Cmb_parameter_output(Index) = New ComboBox
+        g_mo_func_output_sensor.Cmb_parameter_output(Index).Name = Index.ToString
+        g_mo_func_output_sensor.Cmb_parameter_output(Index).Text = Index.ToString
+        g_mo_func_output_sensor.Cmb_parameter_output(Index).Location = New Point(200, 25)
+        g_mo_func_output_sensor.Cmb_parameter_output(Index).Size = New Size(100, 20)
+        g_mo_func_output_sensor.Cmb_parameter_output(Index).DropDownStyle = ComboBoxStyle.DropDownList
+        g_mo_func_output_sensor.Cmb_parameter_output(Index).Items.Add(g_mo_var.str_fo_sensor(0))
+        For Index2 = 0 To 10
+            g_mo_func_output_sensor.Cmb_parameter_output(Index).Items.Add(Index2.ToString & " V")
+        Next
+        If ui_own And 32 <> g_mo_var.ui_func_output(g_mo_var.g_ui_output_index, Index) And _
+            CInt(Math.Round(g_mo_var.ui_func_output(g_mo_var.g_ui_output_index, Index) / 25.5)) + 1 < g_mo_func_output_sensor.Cmb_parameter_output(Index).Items.Count Then
+            g_mo_func_output_sensor.Cmb_parameter_output(Index).SelectedIndex = CInt(Math.Round(g_mo_var.ui_func_output(g_mo_var.g_ui_output_index, Index) / 25.5)) + 1
+        Else
+            g_mo_func_output_sensor.Cmb_parameter_output(Index).SelectedIndex = 0
+        End If
+        GroupBox3.Controls.Add(g_mo_func_output_sensor.Lb_parameter_output(Index))
+        GroupBox3.Controls.Add(g_mo_func_output_sensor.Cmb_parameter_output(Index))
+
+        ' Untere / Obere Ausgangsspannung [V], stored as V * 25.5. Defaults 0 and 10 V.
+        For Index = 7 To 8
+            g_mo_func_output_sensor.Lb_parameter_output(Index) = New Label
+            g_mo_func_output_sensor.Lb_parameter_output(Index).Name = Index.ToString
+            g_mo_func_output_sensor.Lb_parameter_output(Index).Text = g_mo_var.str_sensor_parameter(Index)
+            g_mo_func_output_sensor.Lb_parameter_output(Index).Location = New Point(15, 27 + 25 * (Index - 7))
+            g_mo_func_output_sensor.Lb_parameter_output(Index).Size = New Size(185, 20)
+
+            g_mo_func_output_sensor.f_window_parameter(Index)
+            g_mo_func_output_sensor.NUUPDO_parameter_sensor(Index).Location = New Point(200, 25 + 25 * (Index - 7))
+            g_mo_func_output_sensor.NUUPDO_parameter_sensor(Index).Minimum = 0
+            g_mo_func_output_sensor.NUUPDO_parameter_sensor(Index).Maximum = 10
+            g_mo_func_output_sensor.NUUPDO_parameter_sensor(Index).Increment = 0.1
+            g_mo_func_output_sensor.NUUPDO_parameter_sensor(Index).DecimalPlaces = 1
+            ' In range mode slots 7 and 8 hold range data, so the defaults are shown.
+            If ui_own And 0 = ui_mode Then
+                g_mo_func_output_sensor.NUUPDO_parameter_sensor(Index).Value = Math.Round(g_mo_var.ui_func_output(g_mo_var.g_ui_output_index, Index) / 25.5, 1)
+            Else
+                g_mo_func_output_sensor.NUUPDO_parameter_sensor(Index).Value = (Index - 7) * 10
+            End If
+            GroupBox4.Controls.Add(g_mo_func_output_sensor.Lb_parameter_output(Index))
+            GroupBox4.Controls.Add(g_mo_func_output_sensor.NUUPDO_parameter_sensor(Index))
+            g_mo_var.ui_check_output_exist(Index) = (0 = ui_mode)
+        Next
+
+        ' Messbereich (11, 12) und Skalierung (13, 14)
+        ' 1 (°C): sign-magnitude, up to 125 positive, 126 to 250 negative. Defaults 0/40/0/40.
+        ' 4 (lx): high and low byte in slots 11+12, 13+14, 15+16, 17+18. Defaults 0/1000/0/1000.
+        ' 5 (Bit, linear mode): raw bytes, in GroupBox5. Defaults 0/255/0/255.
+        If 1 = g_mo_var.g_ui_output_sel Or 4 = g_mo_var.g_ui_output_sel Or 5 = g_mo_var.g_ui_output_sel Then
+            For Index = 11 To 14
+                g_mo_func_output_sensor.Lb_parameter_output(Index) = New Label
+                g_mo_func_output_sensor.Lb_parameter_output(Index).Name = Index.ToString
+                g_mo_func_output_sensor.Lb_parameter_output(Index).Text = g_mo_var.str_sensor_parameter(Index)
+                g_mo_func_output_sensor.Lb_parameter_output(Index).Size = New Size(185, 20)
+
+                g_mo_func_output_sensor.f_window_parameter(Index)
+                If 1 = g_mo_var.g_ui_output_sel Then
+                    g_mo_func_output_sensor.NUUPDO_parameter_sensor(Index).Minimum = -125
+                    g_mo_func_output_sensor.NUUPDO_parameter_sensor(Index).Maximum = 125
+                    g_mo_func_output_sensor.NUUPDO_parameter_sensor(Index).Increment = 1
+                    g_mo_func_output_sensor.NUUPDO_parameter_sensor(Index).DecimalPlaces = 0
+                    If ui_own And g_mo_var.ui_func_output(g_mo_var.g_ui_output_index, Index) <= 125 Then
+                        g_mo_func_output_sensor.NUUPDO_parameter_sensor(Index).Value = g_mo_var.ui_func_output(g_mo_var.g_ui_output_index, Index)
+                    ElseIf ui_own And g_mo_var.ui_func_output(g_mo_var.g_ui_output_index, Index) <= 250 Then
+                        g_mo_func_output_sensor.NUUPDO_parameter_sensor(Index).Value = -(g_mo_var.ui_func_output(g_mo_var.g_ui_output_index, Index) - 125)
+                    Else
+                        g_mo_func_output_sensor.NUUPDO_parameter_sensor(Index).Value = ((Index - 11) Mod 2) * 40
+                    End If
+                ElseIf 4 = g_mo_var.g_ui_output_sel Then
+                    g_mo_func_output_sensor.NUUPDO_parameter_sensor(Index).Minimum = 0
+                    g_mo_func_output_sensor.NUUPDO_parameter_sensor(Index).Maximum = 65535
+                    g_mo_func_output_sensor.NUUPDO_parameter_sensor(Index).Increment = 1
+                    g_mo_func_output_sensor.NUUPDO_parameter_sensor(Index).DecimalPlaces = 0
+                    If ui_own Then
+                        g_mo_func_output_sensor.NUUPDO_parameter_sensor(Index).Value = g_mo_var.ui_func_output(g_mo_var.g_ui_output_index, 2 * Index - 11) * 256 + g_mo_var.ui_func_output(g_mo_var.g_ui_output_index, 2 * Index - 10)
+                    Else
+                        g_mo_func_output_sensor.NUUPDO_parameter_sensor(Index).Value = ((Index - 11) Mod 2) * 1000
+                    End If
+                Else
+                    g_mo_func_output_sensor.NUUPDO_parameter_sensor(Index).Minimum = 0
+                    g_mo_func_output_sensor.NUUPDO_parameter_sensor(Index).Maximum = 255
+                    g_mo_func_output_sensor.NUUPDO_parameter_sensor(Index).Increment = 1
+                    g_mo_func_output_sensor.NUUPDO_parameter_sensor(Index).DecimalPlaces = 0
+                    ' In range mode slots 11 to 14 hold range data, so the defaults are shown.
+                    If ui_own And 0 = ui_mode Then
+                        g_mo_func_output_sensor.NUUPDO_parameter_sensor(Index).Value = g_mo_var.ui_func_output(g_mo_var.g_ui_output_index, Index)
+                    Else
+                        g_mo_func_output_sensor.NUUPDO_parameter_sensor(Index).Value = ((Index - 11) Mod 2) * 255
+                    End If
+                End If
+
+                If 5 = g_mo_var.g_ui_output_sel Then
+                    g_mo_func_output_sensor.Lb_parameter_output(Index).Location = New Point(15, 27 + 25 * (Index - 11))
+                    g_mo_func_output_sensor.NUUPDO_parameter_sensor(Index).Location = New Point(200, 25 + 25 * (Index - 11))
+                    GroupBox5.Controls.Add(g_mo_func_output_sensor.Lb_parameter_output(Index))
+                    GroupBox5.Controls.Add(g_mo_func_output_sensor.NUUPDO_parameter_sensor(Index))
+                Else
+                    g_mo_func_output_sensor.Lb_parameter_output(Index).Location = New Point(15, 27 + 25 * (Index - 10))
+                    g_mo_func_output_sensor.NUUPDO_parameter_sensor(Index).Location = New Point(200, 25 + 25 * (Index - 10))
+                    GroupBox3.Controls.Add(g_mo_func_output_sensor.Lb_parameter_output(Index))
+                    GroupBox3.Controls.Add(g_mo_func_output_sensor.NUUPDO_parameter_sensor(Index))
+                End If
+                g_mo_var.ui_check_output_exist(Index) = (0 = ui_mode)
+            Next
+        End If
+
+        ' Temperatur - Offset [°C], after 11 and 12 because it is scaled by their half span:
+        ' up to 125 positive, 126 to 250 negative. Default 0.
+        If 1 = g_mo_var.g_ui_output_sel Then
+            Index = 4
+            g_mo_func_output_sensor.Lb_parameter_output(Index) = New Label
+            g_mo_func_output_sensor.Lb_parameter_output(Index).Name = Index.ToString
+            g_mo_func_output_sensor.Lb_parameter_output(Index).Text = g_mo_var.str_sensor_parameter(Index)
+            g_mo_func_output_sensor.Lb_parameter_output(Index).Location = New Point(15, 27 + 25 * 5)
+            g_mo_func_output_sensor.Lb_parameter_output(Index).Size = New Size(185, 20)
+
+            g_mo_func_output_sensor.f_window_parameter(Index)
+            g_mo_func_output_sensor.NUUPDO_parameter_sensor(Index).Location = New Point(200, 25 + 25 * 5)
+            g_mo_func_output_sensor.NUUPDO_parameter_sensor(Index).Minimum = -125
+            g_mo_func_output_sensor.NUUPDO_parameter_sensor(Index).Maximum = 125
+            g_mo_func_output_sensor.NUUPDO_parameter_sensor(Index).Increment = 0.1
+            g_mo_func_output_sensor.NUUPDO_parameter_sensor(Index).DecimalPlaces = 1
+            ui_half = Math.Abs((g_mo_func_output_sensor.NUUPDO_parameter_sensor(12).Value / 2) - (g_mo_func_output_sensor.NUUPDO_parameter_sensor(11).Value / 2))
+            If ui_own And g_mo_var.ui_func_output(g_mo_var.g_ui_output_index, Index) <= 125 Then
+                g_mo_func_output_sensor.NUUPDO_parameter_sensor(Index).Value = Math.Round(g_mo_var.ui_func_output(g_mo_var.g_ui_output_index, Index) / 255 * ui_half, 1)
+            ElseIf ui_own And g_mo_var.ui_func_output(g_mo_var.g_ui_output_index, Index) <= 250 Then
+                g_mo_func_output_sensor.NUUPDO_parameter_sensor(Index).Value = -Math.Round((g_mo_var.ui_func_output(g_mo_var.g_ui_output_index, Index) - 125) / 255 * ui_half, 1)
+            Else
+                g_mo_func_output_sensor.NUUPDO_parameter_sensor(Index).Value = 0
+            End If
+            GroupBox3.Controls.Add(g_mo_func_output_sensor.Lb_parameter_output(Index))
+            GroupBox3.Controls.Add(g_mo_func_output_sensor.NUUPDO_parameter_sensor(Index))
+            g_mo_var.ui_check_output_exist(Index) = True
+        End If
+
+        ' Individuell: captions of the designer combos, data byte and the five ranges.
+        If 5 = g_mo_var.g_ui_output_sel Then
+            ' 2 = Sensor-Auswertung (cmb_individuell), 3 = Auswahl Datenbyte (cmb_data_byte)
+            For Index = 2 To 3
+                g_mo_func_output_sensor.Lb_parameter_output(Index) = New Label
+                g_mo_func_output_sensor.Lb_parameter_output(Index).Name = Index.ToString
+                g_mo_func_output_sensor.Lb_parameter_output(Index).Text = g_mo_var.str_sensor_parameter(Index)
+                g_mo_func_output_sensor.Lb_parameter_output(Index).Location = New Point(15, 27 + 25 * (Index - 1))
+                g_mo_func_output_sensor.Lb_parameter_output(Index).Size = New Size(185, 20)
+                GroupBox3.Controls.Add(g_mo_func_output_sensor.Lb_parameter_output(Index))
+            Next
+
+            ' The data byte is stored reversed: entry 0 = 7 ... entry 3 = 4.
+            If ui_own And 4 <= g_mo_var.ui_func_output(g_mo_var.g_ui_output_index, 3) And 7 >= g_mo_var.ui_func_output(g_mo_var.g_ui_output_index, 3) Then
+                cmb_data_byte.SelectedIndex = 7 - g_mo_var.ui_func_output(g_mo_var.g_ui_output_index, 3)
+            Else
+                cmb_data_byte.SelectedIndex = 0
+            End If
+
+            ' Range g = 0 to 4 uses 4+3g (lower bound), 5+3g (upper bound) and 6+3g (voltage,
+            ' stored as V * 25.5). Only range mode stores them; default 0.
+            For Index = 4 To 18
+                g_mo_func_output_sensor.Lb_parameter_range(Index) = New Label
+                g_mo_func_output_sensor.Lb_parameter_range(Index).Name = Index.ToString
+                g_mo_func_output_sensor.Lb_parameter_range(Index).Text = g_mo_var.str_sensor_individuell(Index - 4)
+                g_mo_func_output_sensor.Lb_parameter_range(Index).Location = New Point(15, 27 + 25 * (Index - 4))
+                g_mo_func_output_sensor.Lb_parameter_range(Index).Size = New Size(185, 20)
+
+                g_mo_func_output_sensor.f_window_parameter_range(Index)
+                g_mo_func_output_sensor.NUUPDO_parameter_range(Index).Location = New Point(200, 25 + 25 * (Index - 4))
+                If 2 = (Index - 4) Mod 3 Then
+                    g_mo_func_output_sensor.NUUPDO_parameter_range(Index).Minimum = 0
+                    g_mo_func_output_sensor.NUUPDO_parameter_range(Index).Maximum = 10
+                    g_mo_func_output_sensor.NUUPDO_parameter_range(Index).Increment = 0.1
+                    g_mo_func_output_sensor.NUUPDO_parameter_range(Index).DecimalPlaces = 1
+                    If 0 <> ui_mode Then
+                        g_mo_func_output_sensor.NUUPDO_parameter_range(Index).Value = Math.Round(g_mo_var.ui_func_output(g_mo_var.g_ui_output_index, Index) / 25.5, 1)
+                    Else
+                        g_mo_func_output_sensor.NUUPDO_parameter_range(Index).Value = 0
+                    End If
+                Else
+                    g_mo_func_output_sensor.NUUPDO_parameter_range(Index).Minimum = 0
+                    g_mo_func_output_sensor.NUUPDO_parameter_range(Index).Maximum = 255
+                    g_mo_func_output_sensor.NUUPDO_parameter_range(Index).Increment = 1
+                    g_mo_func_output_sensor.NUUPDO_parameter_range(Index).DecimalPlaces = 0
+                    If 0 <> ui_mode Then
+                        g_mo_func_output_sensor.NUUPDO_parameter_range(Index).Value = g_mo_var.ui_func_output(g_mo_var.g_ui_output_index, Index)
+                    Else
+                        g_mo_func_output_sensor.NUUPDO_parameter_range(Index).Value = 0
+                    End If
+                End If
+                GroupBox5.Controls.Add(g_mo_func_output_sensor.Lb_parameter_range(Index))
+                GroupBox5.Controls.Add(g_mo_func_output_sensor.NUUPDO_parameter_range(Index))
+                g_mo_var.ui_check_output_exist_range(Index) = (0 <> ui_mode)
+            Next
+        End If
+
+        cmb_individuell.Visible = (5 = g_mo_var.g_ui_output_sel)
+        cmb_data_byte.Visible = (5 = g_mo_var.g_ui_output_sel)
+        ' Set last: SelectedIndexChanged shows either 7, 8, 11 to 14 or the ranges 4 to 18, so
+        ' all of them must exist by now.
+        If 5 = g_mo_var.g_ui_output_sel Then
+            cmb_individuell.SelectedIndex = ui_mode
+        End If
+
+        ' The loaded values are the baseline for the flagged fields; range values follow, as in
+        ' Apply.
+        For Index = 0 To 24
+            If g_mo_var.ui_check_output_exist(Index) Then
+                g_mo_var.ui_check_output(Index) = g_mo_func_output_sensor.NUUPDO_parameter_sensor(Index).Value
+                g_mo_func_output_sensor.NUUPDO_parameter_sensor(Index).ForeColor = Color.Black
+            End If
+        Next
+        If 5 = g_mo_var.g_ui_output_sel Then
+            For Index = 0 To 24
+                If g_mo_var.ui_check_output_exist_range(Index) Then
+                    g_mo_var.ui_check_output(Index) = g_mo_func_output_sensor.NUUPDO_parameter_range(Index).Value
+                    g_mo_func_output_sensor.NUUPDO_parameter_range(Index).ForeColor = Color.Black
+                End If
+            Next
+        End If
+
     End Function
 
     Public Function f_para_sensor_tab() As Integer
