@@ -53,7 +53,6 @@ Public Class fo_fan
             Me.GroupBox1.Controls.Remove(Lb_sensor(i))
             Me.GroupBox1.Controls.Remove(Lb_sensor(i))
         Next i
-        MyBase.Finalize()
     End Sub
 
     Private Sub fo_fan_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -136,6 +135,120 @@ Public Class fo_fan
 
     Function f_para_output_tab() As Integer
         On Error Resume Next
+        Dim i, k As Integer
+        For i = 0 To 24
+            ui_check_output_exist(i) = False
+        Next i
+
+        'Failure output: "unchanged", then stage 0 to 3 (stored as the stage number, 32 = unchanged)
+        i = 1
+        Lb_parameter_output(i) = New Label
+        Lb_parameter_output(i).Name = i.ToString
+        Lb_parameter_output(i).Text = str_sensor_parameter(i)
+        Lb_parameter_output(i).Location = New Point(15, 27)
+        Lb_parameter_output(i).Size = New Size(185, 20)
+
+        Cmb_parameter_output(i) = New ComboBox
+        Cmb_parameter_output(i).Name = i.ToString
+        Cmb_parameter_output(i).Text = i.ToString
+        Cmb_parameter_output(i).Location = New Point(200, 25)
+        Cmb_parameter_output(i).Size = New Size(100, 20)
+        Cmb_parameter_output(i).DropDownStyle = ComboBoxStyle.DropDownList
+        Cmb_parameter_output(i).Items.Add(str_fo_sensor(0))
+        For k = 0 To 3
+            Cmb_parameter_output(i).Items.Add(str_sensor_parameter(15) & k)
+        Next k
+        If ui_func_output(g_ui_output_index, 0) = g_ui_output_sel And ui_func_output(g_ui_output_index, i) <> 32 And _
+            ui_func_output(g_ui_output_index, i) + 1 < Cmb_parameter_output(i).Items.Count Then
+            Cmb_parameter_output(i).SelectedIndex = ui_func_output(g_ui_output_index, i) + 1
+        Else
+            Cmb_parameter_output(i).SelectedIndex = 0
+        End If
+        GroupBox1.Controls.Add(Lb_parameter_output(i))
+        GroupBox1.Controls.Add(Cmb_parameter_output(i))
+
+        'Number of fan stages: index + 1 is stored
+        i = 3
+        Lb_parameter_output(i) = New Label
+        Lb_parameter_output(i).Name = i.ToString
+        Lb_parameter_output(i).Text = str_sensor_parameter(i)
+        Lb_parameter_output(i).Location = New Point(15, 52)
+        Lb_parameter_output(i).Size = New Size(185, 20)
+
+        Cmb_parameter_output(i) = New ComboBox
+        Cmb_parameter_output(i).Name = i.ToString
+        Cmb_parameter_output(i).Text = i.ToString
+        Cmb_parameter_output(i).Location = New Point(200, 50)
+        Cmb_parameter_output(i).Size = New Size(100, 20)
+        Cmb_parameter_output(i).DropDownStyle = ComboBoxStyle.DropDownList
+        For k = 1 To 3
+            Cmb_parameter_output(i).Items.Add(k.ToString)
+        Next k
+        If ui_func_output(g_ui_output_index, 0) = g_ui_output_sel And ui_func_output(g_ui_output_index, i) >= 1 And _
+            ui_func_output(g_ui_output_index, i) <= 3 Then
+            Cmb_parameter_output(i).SelectedIndex = ui_func_output(g_ui_output_index, i) - 1
+        ElseIf g_ui_output_sel >= 110 And g_ui_output_sel <= 112 Then
+            ' 110/111/112 take 1/2/3 digital outputs.
+            Cmb_parameter_output(i).SelectedIndex = g_ui_output_sel - 110
+        Else
+            Cmb_parameter_output(i).SelectedIndex = 2
+        End If
+        GroupBox1.Controls.Add(Lb_parameter_output(i))
+        GroupBox1.Controls.Add(Cmb_parameter_output(i))
+
+        'Switch values stage 1 to 3 [%], stored unscaled
+        For i = 4 To 6
+            Lb_parameter_output(i) = New Label
+            Lb_parameter_output(i).Name = i.ToString
+            Lb_parameter_output(i).Text = str_sensor_parameter(i)
+            Lb_parameter_output(i).Location = New Point(15, 27 + 25 * (i - 2))
+            Lb_parameter_output(i).Size = New Size(185, 20)
+
+            f_window_parameter(i)
+            NUUPDO_parameter_sensor(i).Location = New Point(200, 25 + 25 * (i - 2))
+            NUUPDO_parameter_sensor(i).Minimum = 0
+            NUUPDO_parameter_sensor(i).Maximum = 100
+            NUUPDO_parameter_sensor(i).Increment = 1
+            NUUPDO_parameter_sensor(i).DecimalPlaces = 0
+            If ui_func_output(g_ui_output_index, 0) = g_ui_output_sel Then
+                NUUPDO_parameter_sensor(i).Value = ui_func_output(g_ui_output_index, i)
+            Else
+                NUUPDO_parameter_sensor(i).Value = 25 * (i - 3)
+            End If
+            GroupBox1.Controls.Add(Lb_parameter_output(i))
+            GroupBox1.Controls.Add(NUUPDO_parameter_sensor(i))
+            ui_check_output_exist(i) = True
+        Next i
+
+        'Stage on-duration [s], stored raw
+        i = 10
+        Lb_parameter_output(i) = New Label
+        Lb_parameter_output(i).Name = i.ToString
+        Lb_parameter_output(i).Text = str_sensor_parameter(i)
+        Lb_parameter_output(i).Location = New Point(15, 27)
+        Lb_parameter_output(i).Size = New Size(185, 20)
+
+        f_window_parameter(i)
+        NUUPDO_parameter_sensor(i).Location = New Point(200, 25)
+        NUUPDO_parameter_sensor(i).Minimum = 0
+        NUUPDO_parameter_sensor(i).Maximum = 255
+        NUUPDO_parameter_sensor(i).Increment = 1
+        NUUPDO_parameter_sensor(i).DecimalPlaces = 0
+        If ui_func_output(g_ui_output_index, 0) = g_ui_output_sel Then
+            NUUPDO_parameter_sensor(i).Value = ui_func_output(g_ui_output_index, i)
+        Else
+            NUUPDO_parameter_sensor(i).Value = 5
+        End If
+        GroupBox5.Controls.Add(Lb_parameter_output(i))
+        GroupBox5.Controls.Add(NUUPDO_parameter_sensor(i))
+        ui_check_output_exist(i) = True
+
+        For i = 0 To 24
+            If ui_check_output_exist(i) = True Then
+                ui_check_output(i) = NUUPDO_parameter_sensor(i).Value
+                NUUPDO_parameter_sensor(i).ForeColor = Color.Black
+            End If
+        Next i
     End Function
 
     Function f_para_sensor_tab() As Integer
