@@ -138,9 +138,9 @@ Public Class fo_info
     End Sub
 
     Private Sub bt_reset_Click(sender As Object, e As EventArgs) Handles bt_reset.Click
-        ' The sensor index is appended in decimal, so sensor 2 sends "A6029A02", and an index of
-        ' 10 or more adds a third digit.
-        ui_buffer_usb_tx = "A6029A0" + g_ui_sensor_sel.ToString
+        ' The sensor index is appended as one hex digit, so sensor 2 sends "A6029A02" and sensor
+        ' 11 sends "A6029A0B".
+        ui_buffer_usb_tx = "A6029A0" + Hex(g_ui_sensor_sel)
         fo_main.f_USB_TX()
     End Sub
 End Class

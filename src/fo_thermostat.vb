@@ -136,7 +136,6 @@ Public Class fo_thermostat
             GroupBox1.Controls.Remove(Lb_parameter_output(9))
             GroupBox1.Controls.Remove(NUUPDO_parameter_sensor(9))
         End If
-        MyBase.Finalize()
     End Sub
 
     Private Sub fo_thermostat_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
@@ -522,10 +521,10 @@ Public Class fo_thermostat
         If ui_func_output(g_ui_output_index, 0) = g_ui_output_sel Then
             If ui_func_output(g_ui_output_index, i) > 125 And ui_func_output(g_ui_output_index, i) <= 250 Then
 
-                NUUPDO_parameter_sensor(i).Value = -(ui_func_output(g_ui_output_index, i) - 125) - (ui_func_output(g_ui_output_index, 14) And &H10) / 10 ' 0 = -125% ; 125 = 0% ; 250 = 125 % 
+                NUUPDO_parameter_sensor(i).Value = -(ui_func_output(g_ui_output_index, i) - 125) - (ui_func_output(g_ui_output_index, 14) And &HF) / 10 ' 0 = -125% ; 125 = 0% ; 250 = 125 % 
             ElseIf ui_func_output(g_ui_output_index, i) <= 125 Then
 
-                NUUPDO_parameter_sensor(i).Value = (ui_func_output(g_ui_output_index, i)) + (ui_func_output(g_ui_output_index, 14) And &H10) / 10 ' 0 = -125% ; 125 = 0% ; 250 = 125 %
+                NUUPDO_parameter_sensor(i).Value = (ui_func_output(g_ui_output_index, i)) + (ui_func_output(g_ui_output_index, 14) And &HF) / 10 ' 0 = -125% ; 125 = 0% ; 250 = 125 %
             Else
                 NUUPDO_parameter_sensor(i).Value = 23
             End If

@@ -178,8 +178,8 @@ Module g_mo_var
     'Funktion zur Festlegung aller Startparameter
     Public Function f_initilal() As Integer
 
-        ' Only ui_tx_Data_byte is reset, and no other buffer or flag is touched. There is no
-        ' Return statement, so the function always returns 0.
+        ' Resets ui_tx_Data_byte and sets the monitor's upper scale limits. There is no Return
+        ' statement, so the function always returns 0.
         Dim i As Integer
 
         'Definition der Datenbyte auf 0x00
@@ -187,6 +187,11 @@ Module g_mo_var
             ' The bound 28 matches the declaration of ui_tx_Data_byte. Resizing the array requires
             ' changing this bound as well.
             ui_tx_Data_byte(i) = "00"
+        Next i
+
+        'Obere Grenzen der Monitor-Skalierung (ungerade Indizes) auf 255
+        For i = 1 To 7 Step 2
+            g_scale_data(i) = 255
         Next i
 
     End Function
