@@ -80,7 +80,6 @@ Public Class fo_delete
 
         Me.DialogResult = System.Windows.Forms.DialogResult.OK
         Me.Close()
-        Finalize()
 
     End Sub
 
@@ -89,7 +88,6 @@ Public Class fo_delete
 
         Me.DialogResult = System.Windows.Forms.DialogResult.Cancel
         Me.Close()
-        Finalize()
 
     End Sub
 

@@ -17,7 +17,6 @@ Public Class fo_digital
         Me.DialogResult = System.Windows.Forms.DialogResult.OK
         Me.Close()
 
-        Me.Finalize()
 
     End Sub
 
@@ -53,7 +52,6 @@ Public Class fo_digital
         Me.DialogResult = System.Windows.Forms.DialogResult.Cancel
         Me.Close()
 
-        Me.Finalize()
     End Sub
 
     Private Sub fo_digital_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
@@ -94,7 +92,6 @@ Public Class fo_digital
                 GroupBox4.Controls.Remove(NUUPDO_parameter_sensor(indexoutput))
             Next
         End If
-        Me.Finalize()
     End Sub
 
     Private Sub fo_digital_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load

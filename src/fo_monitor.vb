@@ -54,7 +54,6 @@ Public Class fo_monitor
             GroupBox2.Controls.Remove(NUUPDO_scale_sensor(Index2 * 2 + 1))
             RemoveHandler NUUPDO_scale_sensor(Index2 * 2 + 1).Validating, AddressOf GroupBoxNUUPDO_scale_sensor_Validating
         Next
-        MyBase.Finalize()
     End Sub
 
     Private Sub fo_monitor_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load

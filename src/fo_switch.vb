@@ -109,7 +109,6 @@ Public Class fo_switch
                 End If
             End If
         End If
-        MyBase.Finalize()
     End Sub
 
     Private Sub fo_switch_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
