@@ -19,22 +19,13 @@ Partial Class fo_learn
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-        Me.lb_learn = New System.Windows.Forms.Label()
         Me.SuspendLayout()
-        '
-        'lb_learn
-        '
-        Me.lb_learn.Location = New System.Drawing.Point(12, 20)
-        Me.lb_learn.Name = "lb_learn"
-        Me.lb_learn.Size = New System.Drawing.Size(300, 20)
-        Me.lb_learn.TabIndex = 0
         '
         'fo_learn
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(324, 60)
-        Me.Controls.Add(Me.lb_learn)
+        Me.ClientSize = New System.Drawing.Size(300, 60)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
         Me.MaximizeBox = False
         Me.MinimizeBox = False
@@ -44,6 +35,4 @@ Partial Class fo_learn
         Me.ResumeLayout(False)
 
     End Sub
-    Friend WithEvents lb_learn As System.Windows.Forms.Label
-
 End Class

@@ -4,9 +4,6 @@ Public Class fo_learn
     Private Sub fo_learn_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim i As Integer
 
-        Me.Text = str_tooltip(1) & " " & (g_ui_sensor_sel + 1).ToString
-        lb_learn.Text = Cmb_typ_sensor(g_ui_sensor_sel).Text
-
         f_sensor_selected(g_ui_sensor_sel)
         ui_buffer_usb_tx = LEARN_SENSOR & "0" & Hex(g_ui_sensor_sel)
         For i = 0 To 19
@@ -15,9 +12,8 @@ Public Class fo_learn
         ui_buffer_usb_tx = "A6" & Hex(Len(ui_buffer_usb_tx) / 2) & ui_buffer_usb_tx
         fo_main.f_USB_TX()
         fo_main.Timer1.Enabled = True                           'Sensorplatz abfragen
-    End Sub
 
-    Private Sub fo_learn_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
+        'Bis der Sensor angelernt ist (fo_main.Timer1) oder abgebrochen wird
         g_ui_state_index = 7                                    'Lerntaste am Sensor drücken
         fo_state.ShowDialog()
         Me.Close()
