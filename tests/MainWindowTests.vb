@@ -1,0 +1,152 @@
+Public Class MainWindowTests
+    Inherits UiTest
+
+    Private Shared ReadOnly Zeros As String = New String("0"c, 48)
+
+    <Fact>
+    Public Sub Start_fills_the_rows_from_the_module()
+        Ui.Run(Sub()
+                   Ui.PowerOn()
+                   Ui.Exchange("A61B9300" & "01" & Zeros)
+                   Ui.Exchange("A61B9304" & "B4" & Zeros)
+                   Forms.fo_main.Show()
+                   Assert.Equal("Sensor - temperature", Cmb_func_output(0).Text)
+                   Assert.Equal("Switch - 1-button operation", Cmb_func_output(4).Text)
+                   Assert.Equal("unused", Cmb_func_output(1).Text)
+                   Assert.Same(Forms.fo_main.GroupBox2, Cmb_func_output(4).Parent)
+                   Assert.Equal("Read out", Bt_main_conf(1).Text)
+                   Assert.Equal("FFFFFFFF", ui_sensor_ID(0))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Start_without_module_says_so_and_opens_the_window()
+        Ui.Run(Sub()
+                   Dim message As String = Nothing
+                   Ui.WhenShown(Of fo_state)(Sub(f)
+                                                 message = f.lb_state.Text
+                                                 f.OK_Button.PerformClick()
+                                             End Sub)
+                   Ui.PowerOn(devices:=0)
+                   Forms.fo_main.Show()
+                   Assert.Equal("No communication! Please connect SRC-ADO!", message)
+                   Assert.True(Forms.fo_main.Visible)
+                   Assert.Equal(16, Forms.fo_main.GroupBox1.Controls.Count)
+                   Assert.Equal(16, Forms.fo_main.GroupBox2.Controls.Count)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Start_refuses_a_module_of_hardware_version_2()
+        Ui.Run(Sub()
+                   Dim message As String = Nothing
+                   Ui.WhenShown(Of fo_state)(Sub(f)
+                                                 message = f.lb_state.Text
+                                                 f.Close()
+                                             End Sub)
+                   Ui.PowerOn("SRC_ADO 4AO 4DO HV2.0 T2")
+                   Dim main As fo_main = Forms.fo_main
+                   main.Show()
+                   Assert.StartsWith("Wrong Software Version!", message)
+                   Assert.EndsWith("HV2.0 T2", message)
+                   Assert.True(main.IsDisposed)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Start_asks_the_type_of_an_unmarked_module()
+        Ui.Run(Sub()
+                   Ui.WhenShown(Of fo_type)(Sub(f)
+                                                f.rb_type2.Checked = True
+                                                f.OK_Button.PerformClick()
+                                            End Sub)
+                   Ui.StartMain("SRC_ADO 4AO 4DO HV3.1")
+                   Assert.Equal("SRC_ADO 4AO 4DO HV3.1 T2", FT_EEPROM_Description)
+                   Assert.Contains("Constant - FanCoil", Cmb_func_output(0).Items.Cast(Of String)())
+                   Assert.DoesNotContain("Dim - 1-button operation", Cmb_func_output(0).Items.Cast(Of String)())
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Read_out_reads_the_module_again()
+        Ui.Run(Sub()
+                   Ui.StartMain()
+                   Ui.Exchange("A61B9301" & "02" & Zeros)
+                   Bt_main_conf(1).PerformClick()
+                   Assert.Equal("Sensor - relative humidity", Cmb_func_output(1).Text)
+                   Assert.Equal(2, ui_func_output(1, 0))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Apply_sends_all_outputs_and_sensors()
+        Ui.Run(Sub()
+                   Ui.StartMain()
+                   For i As Integer = 0 To 24
+                       ui_func_output(2, i) = i + 1
+                   Next
+                   ui_func_sensor(3, 0) = 7
+                   ui_func_sensor(3, 1) = &H1
+                   ui_func_sensor(3, 2) = &H2
+                   ui_func_sensor(3, 3) = &H3
+                   ui_func_sensor(3, 4) = &H4
+                   ui_func_sensor(3, 14) = 1
+                   Bt_main_conf(0).PerformClick()
+                   Assert.Equal("A61B9402" & "0102030405060708090A0B0C0D0E0F10111213141516171819", Ui.Exchange("A6029402"))
+                   Assert.Equal("A6169603" & "07" & "01020304" & "00" & New String("0"c, 16) & "01" & New String("0"c, 10), Ui.Exchange("A6029603"))
+                   Assert.Equal("01020304", ui_sensor_ID(3))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub A_function_that_takes_the_next_output_needs_it_free()
+        Ui.Run(Sub()
+                   Ui.StartMain()
+                   Dim message As String = Nothing
+                   Cmb_func_output(1).Text = str_Cmb_func_output(1)
+                   Ui.WhenShown(Of fo_state)(Sub(f)
+                                                 message = f.lb_state.Text
+                                                 f.OK_Button.PerformClick()
+                                             End Sub)
+                   Cmb_func_output(0).Text = str_Cmb_func_output(75)
+                   Assert.Equal("Output used!", message)
+                   Assert.Equal(0, Cmb_func_output(0).SelectedIndex)
+
+                   Cmb_func_output(1).SelectedIndex = 0
+                   Cmb_func_output(0).Text = str_Cmb_func_output(75)
+                   Assert.Equal(str_Cmb_func_output(75), Cmb_func_output(0).Text)
+                   Assert.False(Cmb_func_output(1).Enabled)
+                   Assert.False(Bt_set_output(1).Enabled)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Unused_function_clears_the_output_at_once()
+        Ui.Run(Sub()
+                   Ui.PowerOn()
+                   Ui.Exchange("A61B9303" & "01" & "05" & New String("0"c, 46))
+                   Forms.fo_main.Show()
+                   Cmb_func_output(3).SelectedIndex = 0
+                   Bt_set_output(3).PerformClick()
+                   Assert.Equal("A61B9403" & New String("0"c, 50), Ui.Exchange("A6029403"))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub About_shows_the_module_and_End_closes_the_window()
+        Ui.Run(Sub()
+                   Ui.StartMain()
+                   Dim version As String = Nothing
+                   Ui.WhenShown(Of fo_about)(Sub(f)
+                                                 version = f.lblversion2.Text
+                                                 f.Close()
+                                             End Sub)
+                   Forms.fo_main.mnu_about.PerformClick()
+                   Assert.StartsWith("SRC_ADO 4AO 4DO HV3.1 T2 SV", version)
+
+                   Dim main As fo_main = Forms.fo_main
+                   Bt_main_conf(3).PerformClick()
+                   Assert.True(main.IsDisposed)
+               End Sub)
+    End Sub
+End Class
