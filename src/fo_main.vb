@@ -133,8 +133,13 @@ Public Class fo_main
     End Sub
 
     Private Sub mnu_help_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnu_help.Click
+        Dim file As String = Application.StartupPath & g_Dokumentationsdatei.Replace("\"c, IO.Path.DirectorySeparatorChar)
         On Error Resume Next
-        System.Diagnostics.Process.Start(Application.StartupPath & g_Dokumentationsdatei.Replace("\"c, IO.Path.DirectorySeparatorChar))
+        If Environment.OSVersion.Platform = PlatformID.Unix Then
+            System.Diagnostics.Process.Start("xdg-open", """" & file & """")  'Mono startet unter Linux nur Programme
+        Else
+            System.Diagnostics.Process.Start(file)
+        End If
     End Sub
 
     Private Sub mnu_about_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnu_about.Click

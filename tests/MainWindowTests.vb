@@ -149,4 +149,67 @@ Public Class MainWindowTests
                    Assert.True(main.IsDisposed)
                End Sub)
     End Sub
+    <Fact>
+    Public Sub Settings_saved_to_a_file_open_again_and_apply()
+        Ui.Run(Sub()
+                   Dim file As String = IO.Path.Combine(IO.Path.GetTempPath(), "srcado-test.ado")
+                   IO.File.Delete(file)
+                   Ui.PowerOn()
+                   Ui.Exchange("A61B9300" & "01" & "05" & New String("0"c, 46))
+                   Ui.Exchange("A61692" & "00" & "07" & "AABBCCDD" & "01" & "01" & New String("0"c, 14) & "01" & New String("0"c, 10))
+                   Forms.fo_main.Show()
+                   Ui.ChooseFile(file)
+                   Forms.fo_main.mnu_save.PerformClick()
+                   Dim lines() As String = IO.File.ReadAllLines(file)
+                   Assert.Equal("SRC_ADO 4AO 4DO HV3.1 T2", lines(2))
+                   Assert.StartsWith("1;5;0;", lines(4))
+                   Assert.StartsWith("AABBCCDD;7;170;187;204;221;1;1;", lines(12))
+
+                   ' A module without settings: Open, then Apply sends the file's settings.
+                   Ui.Exchange("A6029500")
+                   Ui.Exchange("A61B9300" & New String("0"c, 50))
+                   Bt_main_conf(1).PerformClick()
+                   Ui.ChooseFile(file)
+                   Forms.fo_main.mnu_open.PerformClick()
+                   Assert.Equal("Sensor - temperature", Cmb_func_output(0).Text)
+                   Bt_main_conf(0).PerformClick()
+                   Assert.StartsWith("A61B94000105", Ui.Exchange("A6029400"))
+                   Assert.StartsWith("A6169600" & "07AABBCCDD0101", Ui.Exchange("A6029600"))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub A_settings_file_of_another_version_is_refused()
+        Ui.Run(Sub()
+                   Dim file As String = IO.Path.Combine(IO.Path.GetTempPath(), "srcado-test-v2.ado")
+                   IO.File.WriteAllLines(file, {"01.01.2020", "FT1", "SRC_ADO 4AO 4DO HV2.0", "", "1;5;"})
+                   Ui.StartMain()
+                   Dim message As String = Nothing
+                   Ui.ChooseFile(file)
+                   Ui.WhenShown(Of Form)(Sub(f)
+                                             message = CStr(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f))
+                                             f.Close()
+                                         End Sub)
+                   Forms.fo_main.mnu_open.PerformClick()
+                   Assert.Equal("Wrong version.", message)
+                   Assert.Equal(0, ui_func_output(0, 0))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Help_opens_the_documentation_of_the_language()
+        Ui.Run(Sub()
+                   Dim bin As String = IO.Path.Combine(IO.Path.GetTempPath(), "srcado-bin")
+                   Dim opened As String = IO.Path.Combine(bin, "opened.txt")
+                   IO.Directory.CreateDirectory(bin)
+                   IO.File.Delete(opened)
+                   IO.File.WriteAllText(IO.Path.Combine(bin, "xdg-open"), "#!/bin/sh" & vbLf & "echo ""$1"" > " & opened & vbLf)
+                   Process.Start("chmod", "+x " & IO.Path.Combine(bin, "xdg-open")).WaitForExit()
+                   Environment.SetEnvironmentVariable("PATH", bin & ":" & Environment.GetEnvironmentVariable("PATH"))
+                   Ui.StartMain()
+                   Forms.fo_main.mnu_help.PerformClick()
+                   Ui.Wait(1000)
+                   Assert.Equal(IO.Path.Combine(Application.StartupPath, "Doc", "src_ado_eng.pdf"), IO.File.ReadAllText(opened).Trim())
+               End Sub)
+    End Sub
 End Class

@@ -91,6 +91,14 @@ Module Ui
         timer.Start()
     End Sub
 
+    ' Chooses the file in the file dialog that the code under test opens (Mono's dialog form).
+    Public Sub ChooseFile(ByVal path As String)
+        WhenShown(Of Form)(Sub(f)
+                               f.Controls.OfType(Of ComboBox)().First(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.DropDownStyle = ComboBoxStyle.DropDown).Text = path
+                               f.Controls.OfType(Of Button)().First(Function(b) b.Text = "Save" OrElse b.Text = "Open").PerformClick()
+                           End Sub)
+    End Sub
+
     ' One request frame to the module, as hex text; the reply as hex text.
     Public Function Exchange(ByVal frame As String) As String
         Dim bytes(frame.Length \ 2 - 1) As Byte
