@@ -110,7 +110,7 @@ Public Class OutputDialogTests
         Ui.Run(Sub()
                    Ui.StartMain()
                    Ui.Exchange("A60497020366")
-                   Dim info, polled As String
+                   Dim info As String = Nothing, polled As String = Nothing
                    Ui.WhenShown(Of fo_info)(Sub(f)
                                                 Ui.Wait(600)
                                                 info = f.lb_databyte(0).Text

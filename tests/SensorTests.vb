@@ -149,7 +149,7 @@ Public Class SensorTests
                    Learned(0, "AABBCCDD", "01")
                    IO.File.WriteAllText(Ui.Radio, "AABBCCDD 12 34 56 FF" & vbLf)
                    Forms.fo_main.Show()
-                   Dim raw, scaled As String
+                   Dim raw As String = Nothing, scaled As String = Nothing
                    Ui.WhenShown(Of fo_monitor)(Sub(m)
                                                    m.Flag_read = 0
                                                    m.f_read_sensor()
