@@ -477,10 +477,6 @@ Public Class fo_sensor
 
     End Function
 
-    ''' <summary>
-    ''' Adds the fifteen sensor rows to GroupBox2 and then sets each row's type list, buttons and
-    ''' checkbox from the stored sensor data.
-    ''' </summary>
     Function f_para_output_tab() As Integer
         Dim Index, Index2, ui_mode As Integer
         Dim ui_own As Boolean
@@ -732,6 +728,10 @@ Public Class fo_sensor
 
     End Function
 
+    ''' <summary>
+    ''' Adds the fifteen sensor rows to GroupBox2 and then sets each row's type list, buttons and
+    ''' checkbox from the stored sensor data.
+    ''' </summary>
     Public Function f_para_sensor_tab() As Integer
         Dim Index As Integer
         On Error Resume Next
