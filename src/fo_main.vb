@@ -2,12 +2,14 @@ Public Class fo_main
 
     Private Sub fo_main_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim i As Integer
+        Dim hardware_version As Double
 
         f_initilal()
 
         'USB-Baustein öffnen; Modul ohne Typkennung -> Typ abfragen
         f_open_FTDI()
-        If DeviceCount > 0 And Val(Mid(FT_EEPROM_Description, 19, 3)) >= 3 And Trim(Mid(FT_EEPROM_Description, 23, 2)) = "" Then
+        hardware_version = Val(Mid(FT_EEPROM_Description, 19, 3))
+        If DeviceCount > 0 And hardware_version >= 3 And Trim(Mid(FT_EEPROM_Description, 23, 2)) = "" Then
             fo_type.ShowDialog()
         End If
         f_language(1)
@@ -15,7 +17,7 @@ Public Class fo_main
         If DeviceCount = 0 Then                                 'Keine Verbindung
             g_ui_state_index = 4
             fo_state.ShowDialog()
-        ElseIf Val(Mid(FT_EEPROM_Description, 19, 3)) < 3 Then  'Falsche Hardware-Version
+        ElseIf hardware_version < 3 Then                        'Falsche Hardware-Version
             g_ui_state_index = 3
             fo_state.ShowDialog()
             Me.Close()

@@ -5,19 +5,18 @@ Module g_mo_FTDI
     Private ftdi_device As New FTD2XX_NET.FTDI
 
     '--- USB-Baustein suchen, den ersten öffnen und Beschreibung/Seriennummer lesen ---------
-    Public Function f_open_FTDI() As Boolean
+    Public Sub f_open_FTDI()
         Dim count As UInteger = 0
 
         DeviceCount = 0
         ftdi_device.GetNumberOfDevices(count)
-        If count = 0 Then Return False
-        If ftdi_device.OpenByIndex(0) <> FTD2XX_NET.FTDI.FT_STATUS.FT_OK Then Return False
+        If count = 0 Then Exit Sub
+        If ftdi_device.OpenByIndex(0) <> FTD2XX_NET.FTDI.FT_STATUS.FT_OK Then Exit Sub
 
         DeviceCount = CInt(count)
         ftdi_device.GetDescription(FT_EEPROM_Description)
         ftdi_device.GetSerialNumber(FT_Serial_Number)
-        Return True
-    End Function
+    End Sub
 
     '--- Telegramm senden und die Antwort lesen (A6, Länge, Daten); Nothing bei Fehler ------
     Public Function f_exchange_FTDI(ByVal tx() As Byte) As Byte()
