@@ -7,7 +7,7 @@ Public Class fo_learn
         f_sensor_selected(g_ui_sensor_sel)
         ui_buffer_usb_tx = LEARN_SENSOR & "0" & Hex(g_ui_sensor_sel)
         For i = 0 To 19
-            ui_buffer_usb_tx = ui_buffer_usb_tx & Hex(ui_func_sensor(g_ui_sensor_sel, i)).PadLeft(2, "0"c)
+            ui_buffer_usb_tx = ui_buffer_usb_tx & Hex(ui_func_sensor(g_ui_sensor_sel, i) And 255).PadLeft(2, "0"c)
         Next
         ui_buffer_usb_tx = "A6" & Hex(Len(ui_buffer_usb_tx) / 2) & ui_buffer_usb_tx
         fo_main.f_USB_TX()

@@ -86,7 +86,7 @@ Public Class fo_main
         For i = 0 To 7
             ui_buffer_usb_tx = SET_OUTPUT & "0" & Hex(i)
             For j = 0 To 24
-                ui_buffer_usb_tx = ui_buffer_usb_tx & Hex(ui_func_output(i, j)).PadLeft(2, "0"c)
+                ui_buffer_usb_tx = ui_buffer_usb_tx & Hex(ui_func_output(i, j) And 255).PadLeft(2, "0"c)
             Next
             ui_buffer_usb_tx = "A6" & Hex(Len(ui_buffer_usb_tx) / 2) & ui_buffer_usb_tx
             f_USB_TX()

@@ -73,7 +73,7 @@ Public Class OutputDialogTests
     <InlineData(0, 5, "i=1 c1=0 d=3 r4=5 r5=50 r6=1 r7=51 r8=100 r9=3.3 r10=101 r11=150 r12=5 r13=151 r14=200 r15=7.5 r16=201 r17=255 r18=10")>
     <InlineData(0, 20, "c1=2 c3=1 n4=10 n5=60 n6=90 n10=30")>
     <InlineData(4, 112, "c1=4 c3=2 n4=20 n5=40 n6=80 n10=12")>
-    <InlineData(0, 60, "n12=20.1 n13=23.5")>
+    <InlineData(0, 60, "n10=12 n11=30 n12=20.1 n13=23.5")>
     Public Sub Output_parameters_reopen_as_they_were_sent(ByVal output As Integer, ByVal code As Integer, ByVal values As String)
         Ui.Run(Sub()
                    Ui.StartMain()
