@@ -105,6 +105,7 @@ Public Class fo_main
             For i = 0 To 19
                 ui_func_sensor(g_ui_sensor_sel, i) = ui_buffer_usb_rx(i + 4)
             Next
+            Cb_func_sensor(g_ui_sensor_sel).Enabled = True          'neue Zeile: die Regeln des Dialogs entscheiden
             f_set_sensor_row()
             fo_state.Close()
         End If

@@ -41,6 +41,30 @@ Public Class SensorTests
                End Sub)
     End Sub
 
+    ' The row of an empty slot in the switch dialog starts with its tick box disabled (type 0);
+    ' once a sensor is taught in there, the dialog's rules for its type decide.
+    <Theory>
+    <InlineData(180, "B4")>
+    <InlineData(200, "C8")>
+    Public Sub A_sensor_taught_in_the_switch_dialog_can_be_allocated_at_once(ByVal code As Integer, ByVal allocation As String)
+        Ui.Run(Sub()
+                   Ui.StartMain()
+                   Cmb_func_output(4).Text = str_Cmb_func_output(code)
+                   Ui.WhenShown(Of fo_switch)(Sub(f)
+                                                  f.TabControl1.SelectedTab = f.TabPage2
+                                                  Assert.False(Cb_func_sensor(2).Enabled)
+                                                  Cmb_typ_sensor(2).SelectedIndex = 1
+                                                  Ui.WhenShown(Of fo_state)(Sub(s) IO.File.AppendAllText(Ui.Radio, "0180A3F2 12 34 56 78" & vbLf))
+                                                  Bt_learn_sensor(2).PerformClick()
+                                                  Assert.True(Cb_func_sensor(2).Enabled)
+                                                  Cb_func_sensor(2).Checked = True
+                                                  f.OK_Button.PerformClick()
+                                              End Sub)
+                   Bt_set_output(4).PerformClick()
+                   Assert.Equal(allocation, Ui.Exchange("A6029602").Substring(8 + 2 * 10, 2))
+               End Sub)
+    End Sub
+
     <Fact>
     Public Sub Learn_needs_a_device_type_and_cancel_leaves_the_slot_empty()
         Ui.Run(Sub()
