@@ -14,12 +14,12 @@ Public Class fo_about
     End Sub
 
     Private Sub lblHyperlink_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lblHyperlink.LinkClicked
-        System.Diagnostics.Process.Start("http://www.dornevia.example")
+        fo_main.f_open("http://www.dornevia.example")
     End Sub
 
     Private Sub lblemail_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lblemail.LinkClicked
 
-        System.Diagnostics.Process.Start("mailto:email@dornevia.example")
+        fo_main.f_open("mailto:email@dornevia.example")
     End Sub
 
 End Class

@@ -136,7 +136,11 @@ Public Class fo_main
     End Sub
 
     Private Sub mnu_help_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnu_help.Click
-        Dim file As String = Application.StartupPath & g_Dokumentationsdatei.Replace("\"c, IO.Path.DirectorySeparatorChar)
+        f_open(Application.StartupPath & g_Dokumentationsdatei.Replace("\"c, IO.Path.DirectorySeparatorChar))
+    End Sub
+
+    '--- Datei oder Adresse (http:, mailto:) mit dem zugehörigen Programm öffnen -------------
+    Public Sub f_open(ByVal file As String)
         On Error Resume Next
         If Environment.OSVersion.Platform = PlatformID.Unix Then
             System.Diagnostics.Process.Start("xdg-open", """" & file & """")  'Mono startet unter Linux nur Programme

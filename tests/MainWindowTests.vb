@@ -197,19 +197,34 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
-    Public Sub Help_opens_the_documentation_of_the_language()
+    Public Sub Help_and_the_About_links_go_to_xdg_open()
         Ui.Run(Sub()
                    Dim bin As String = IO.Path.Combine(IO.Path.GetTempPath(), "srcado-bin")
                    Dim opened As String = IO.Path.Combine(bin, "opened.txt")
+                   Dim link As Action(Of LinkLabel) = Sub(l) GetType(LinkLabel).GetMethod("OnLinkClicked", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(l, {New LinkLabelLinkClickedEventArgs(Nothing)})
                    IO.Directory.CreateDirectory(bin)
                    IO.File.Delete(opened)
-                   IO.File.WriteAllText(IO.Path.Combine(bin, "xdg-open"), "#!/bin/sh" & vbLf & "echo ""$1"" > " & opened & vbLf)
-                   Process.Start("chmod", "+x " & IO.Path.Combine(bin, "xdg-open")).WaitForExit()
+                   IO.File.Delete(IO.Path.Combine(bin, "xdg-open"))
                    Environment.SetEnvironmentVariable("PATH", bin & ":" & Environment.GetEnvironmentVariable("PATH"))
                    Ui.StartMain()
+                   ' Without xdg-open a link opens nothing and the program goes on.
+                   Ui.WhenShown(Of fo_about)(Sub(f)
+                                                 link(f.lblHyperlink)
+                                                 f.Close()
+                                             End Sub)
+                   Forms.fo_main.mnu_about.PerformClick()
+
+                   IO.File.WriteAllText(IO.Path.Combine(bin, "xdg-open"), "#!/bin/sh" & vbLf & "echo ""$1"" >> " & opened & vbLf)
+                   Process.Start("chmod", "+x " & IO.Path.Combine(bin, "xdg-open")).WaitForExit()
                    Forms.fo_main.mnu_help.PerformClick()
+                   Ui.WhenShown(Of fo_about)(Sub(f)
+                                                 link(f.lblHyperlink)
+                                                 link(f.lblemail)
+                                                 f.Close()
+                                             End Sub)
+                   Forms.fo_main.mnu_about.PerformClick()
                    Ui.Wait(1000)
-                   Assert.Equal(IO.Path.Combine(Application.StartupPath, "Doc", "src_ado_eng.pdf"), IO.File.ReadAllText(opened).Trim())
+                   Assert.Equal({IO.Path.Combine(Application.StartupPath, "Doc", "src_ado_eng.pdf"), "http://www.dornevia.example", "mailto:email@dornevia.example"}, IO.File.ReadAllLines(opened).OrderBy(Function(l) l, StringComparer.Ordinal))
                End Sub)
     End Sub
 End Class
