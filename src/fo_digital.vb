@@ -169,7 +169,8 @@ Public Class fo_digital
         f_window_parameter(index)
         NUUPDO_parameter_sensor(index).Location = New Point(200, 50)
         NUUPDO_parameter_sensor(index).Minimum = 0
-        NUUPDO_parameter_sensor(index).Maximum = 65535
+        ' 65279 = 254 + 255 * 255, the largest value whose high part still fits one byte.
+        NUUPDO_parameter_sensor(index).Maximum = 65279
         NUUPDO_parameter_sensor(index).Increment = 1
         NUUPDO_parameter_sensor(index).DecimalPlaces = 0
         If ui_func_output(g_ui_output_index, 0) = g_ui_output_sel Then
@@ -205,7 +206,7 @@ Public Class fo_digital
             f_window_parameter(index)
             NUUPDO_parameter_sensor(index).Location = New Point(200, 75)
             NUUPDO_parameter_sensor(index).Minimum = 0
-            NUUPDO_parameter_sensor(index).Maximum = 65535
+            NUUPDO_parameter_sensor(index).Maximum = 65279
             NUUPDO_parameter_sensor(index).Increment = 1
             NUUPDO_parameter_sensor(index).DecimalPlaces = 0
             If ui_func_output(g_ui_output_index, 0) = g_ui_output_sel Then

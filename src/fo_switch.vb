@@ -180,7 +180,7 @@ Public Class fo_switch
                     ' Value is outside its range. Under On Error Resume Next that value would be
                     ' silently dropped.
                     NUUPDO_parameter_sensor(ui_channel).Minimum = 0
-                    NUUPDO_parameter_sensor(ui_channel).Maximum = 65535
+                    NUUPDO_parameter_sensor(ui_channel).Maximum = 65279
                     NUUPDO_parameter_sensor(ui_channel).Increment = 1
                     NUUPDO_parameter_sensor(ui_channel).DecimalPlaces = 0
                     ' Stored parameters are used only when channel 0 of this output still holds
@@ -341,9 +341,9 @@ Public Class fo_switch
                 NUUPDO_parameter_sensor(ui_channel).Increment = 0.1
                 NUUPDO_parameter_sensor(ui_channel).DecimalPlaces = 1
                 If ui_func_output(g_ui_output_index, 0) = g_ui_output_sel Then
-                    ' Stored values above 100 show as 0. Otherwise value / 25.5 gives volts with
-                    ' one decimal, so 51 shows 2.0.
-                    If ui_func_output(g_ui_output_index, ui_channel) > 100 Then
+                    ' Stored values above 255 show as 0. Otherwise value / 25.5 gives volts with
+                    ' one decimal, so 51 shows 2.0 and 255 shows 10.0, as saved.
+                    If ui_func_output(g_ui_output_index, ui_channel) > 255 Then
                         NUUPDO_parameter_sensor(ui_channel).Value = 0
                     Else
                         If 10 >= (ui_func_output(g_ui_output_index, ui_channel) / 25.5) Then
@@ -427,7 +427,7 @@ Public Class fo_switch
                 f_window_parameter(ui_channel)
                 NUUPDO_parameter_sensor(ui_channel).Location = New Point(200, 50)          '200 201
                 NUUPDO_parameter_sensor(ui_channel).Minimum = 0
-                NUUPDO_parameter_sensor(ui_channel).Maximum = 65535
+                NUUPDO_parameter_sensor(ui_channel).Maximum = 65279
                 NUUPDO_parameter_sensor(ui_channel).Increment = 1
                 NUUPDO_parameter_sensor(ui_channel).DecimalPlaces = 0
                 If ui_func_output(g_ui_output_index, 0) = g_ui_output_sel Then
@@ -475,7 +475,7 @@ Public Class fo_switch
                     f_window_parameter(ui_channel)
                     NUUPDO_parameter_sensor(ui_channel).Location = New Point(200, 50)          '200 201
                     NUUPDO_parameter_sensor(ui_channel).Minimum = 0
-                    NUUPDO_parameter_sensor(ui_channel).Maximum = 65535
+                    NUUPDO_parameter_sensor(ui_channel).Maximum = 65279
                     NUUPDO_parameter_sensor(ui_channel).Increment = 1
                     NUUPDO_parameter_sensor(ui_channel).DecimalPlaces = 0
                     If ui_func_output(g_ui_output_index, 0) = g_ui_output_sel Then
@@ -504,7 +504,7 @@ Public Class fo_switch
                         f_window_parameter(ui_channel)
                         NUUPDO_parameter_sensor(ui_channel).Location = New Point(200, 50)          '180
                         NUUPDO_parameter_sensor(ui_channel).Minimum = 0
-                        NUUPDO_parameter_sensor(ui_channel).Maximum = 65535
+                        NUUPDO_parameter_sensor(ui_channel).Maximum = 65279
                         NUUPDO_parameter_sensor(ui_channel).Increment = 1
                         NUUPDO_parameter_sensor(ui_channel).DecimalPlaces = 0
                         If ui_func_output(g_ui_output_index, 0) = g_ui_output_sel Then

@@ -213,7 +213,7 @@ Public Class fo_thermostat
         If ui_func_output(g_ui_output_index, 0) = g_ui_output_sel Then
             If ui_func_output(g_ui_output_index, i) = 32 Then
                 Cmb_parameter_output(i).SelectedIndex = 0
-            ElseIf Cmb_parameter_output(i).Items.Count >= Math.Round(ui_func_output(g_ui_output_index, i) / 25.5, 1) + 1 Then
+            ElseIf Cmb_parameter_output(i).Items.Count > Math.Round(ui_func_output(g_ui_output_index, i) / 25.5, 1) + 1 Then
                 ' The list index is the byte divided by 25.5, plus one, since index 0 holds the
                 ' str_fo_sensor(0) entry. For example, byte 51 gives 2 + 1 = 3, the "20 %" entry.
                 ' Byte 32 is read as index 0, and a byte that would point past the end of the list
@@ -240,7 +240,7 @@ Public Class fo_thermostat
         f_window_parameter(i)
         NUUPDO_parameter_sensor(i).Location = New Point(15 + 185, 25 * 0 + 25)
         NUUPDO_parameter_sensor(i).Minimum = -125
-        NUUPDO_parameter_sensor(i).Maximum = 124
+        NUUPDO_parameter_sensor(i).Maximum = 125
         NUUPDO_parameter_sensor(i).Increment = 1
         NUUPDO_parameter_sensor(i).DecimalPlaces = 0
         If ui_func_output(g_ui_output_index, 0) = g_ui_output_sel Then
@@ -713,7 +713,7 @@ Public Class fo_thermostat
         f_window_parameter(i)
         NUUPDO_parameter_sensor(i).Location = New Point(15 + 185, 25 * 1 + 25)
         NUUPDO_parameter_sensor(i).Minimum = 0
-        NUUPDO_parameter_sensor(i).Maximum = 65535
+        NUUPDO_parameter_sensor(i).Maximum = 65279
         NUUPDO_parameter_sensor(i).Increment = 1
         NUUPDO_parameter_sensor(i).DecimalPlaces = 0
         If ui_func_output(g_ui_output_index, 0) = g_ui_output_sel Then

@@ -74,9 +74,10 @@ Public Class OutputDialogTests
     <InlineData(0, 20, "c1=2 c3=1 n4=10 n5=60 n6=90 n10=30")>
     <InlineData(4, 112, "c1=4 c3=2 n4=20 n5=40 n6=80 n10=12")>
     <InlineData(0, 60, "n10=12 n11=30 n12=20.1 n13=23.5")>
-    Public Sub Output_parameters_reopen_as_they_were_sent(ByVal output As Integer, ByVal code As Integer, ByVal values As String)
+    <InlineData(0, 30, "n7=5 n8=9", "T3")>
+    Public Sub Output_parameters_reopen_as_they_were_sent(ByVal output As Integer, ByVal code As Integer, ByVal values As String, Optional ByVal type As String = "T2")
         Ui.Run(Sub()
-                   Ui.StartMain()
+                   Ui.StartMain("SRC_ADO 4AO 4DO HV3.1 " & type)
                    Dim shown As String = Nothing
                    InDialog(Of Form)(output, code, Sub(f)
                                                        SetControls(f, values)
