@@ -52,6 +52,16 @@ Public Class fo_delete
 
         fo_main.f_USB_TX()
 
+        ' Only the reply to this read is taken over: after a link error the buffers still hold an
+        ' earlier reply, so nothing is stored and the missing link is shown instead of OK.
+        If g_open_error <> 0 Or ui_buffer_usb_rx(2) <> &H96 Or ui_buffer_usb_rx(3) <> g_ui_sensor_sel Then
+            g_ui_state_index = 4
+            fo_state.ShowDialog()
+            Me.DialogResult = System.Windows.Forms.DialogResult.Cancel
+            Me.Close()
+            Exit Sub
+        End If
+
         ' Mid is 1-based, so characters 11 to 18 of the reply hold the sensor ID.
         ui_sensor_ID(g_ui_sensor_sel) = Mid(ui_telegram, 11, 8)
 

@@ -97,6 +97,9 @@ Public Class fo_info
                 Next
 
                 PictureBox1.Visible = True
+                ' Each tick's new images take the place of the last ones, which are disposed.
+                Dim old_image As Image = PictureBox1.Image
+                Dim old_info_image As Image = Bt_info_sensor(g_ui_sensor_sel).Image
                 ' Only failure state 1 offers the reset button; state 3 shows a different alarm
                 ' without reset.
                 If (g_ui_Data_failure(g_ui_sensor_sel) = 3) Then
@@ -128,6 +131,8 @@ Public Class fo_info
                 ElseIf (g_ui_Data_failure(g_ui_sensor_sel) = 3) Then
                     Bt_info_sensor(g_ui_sensor_sel).Image = New Bitmap(My.Resources.info4)
                 End If
+                If Not old_image Is Nothing Then old_image.Dispose()
+                If Not old_info_image Is Nothing And Not old_info_image Is Bt_info_sensor(g_ui_sensor_sel).Image Then old_info_image.Dispose()
             End If
         End If
     End Sub

@@ -2,7 +2,7 @@ Public Class fo_test
     Friend Bt_set_analog(4) As System.Windows.Forms.Button
     Friend Bt_set_relais_on(4) As System.Windows.Forms.Button
     Friend Bt_set_relais_off(4) As System.Windows.Forms.Button
-    Friend Lb_output(8) As System.Windows.Forms.Label
+    Friend Lbl_output(8) As System.Windows.Forms.Label
     Friend NUUPDO_analog(4) As System.Windows.Forms.NumericUpDown
     Public help As Integer
 
@@ -80,7 +80,7 @@ Public Class fo_test
         If g_mo_var.DeviceCount > 0 Then
             ' Only the 13th character of the EEPROM description decides this. With no device, all
             ' four relays stay visible.
-            If Mid(g_mo_FTDI.FT_EEPROM_Description, 13, 1) = 2 Then       'display onmy 2 relais for one input
+            If Mid(g_mo_FTDI.FT_EEPROM_Description, 13, 1) = "2" Then       'display onmy 2 relais for one input
                 For i As Integer = 2 To 3
                     Bt_set_relais_on(i).Visible = False
                     Bt_set_relais_off(i).Visible = False

@@ -313,13 +313,14 @@ Module g_mo_func_main
                 End If
             End If
         Else
-            ' The limit keeps i+2 at 8 or below, the last slot of the arrays.
+            ' The limit keeps i+2 at 8 or below, the last slot of the arrays. i+2 is only freed
+            ' while i+1 holds no function, since a function on i+1 may take i+2 itself.
             If i < 7 Then
                 If Cmb_func_output(i + 1).SelectedIndex = 0 Then
                     Cmb_func_output(i + 1).Enabled = True      '---------------------------Button enable
                     Bt_set_output(i + 1).Enabled = True
                 End If
-                If Cmb_func_output(i + 2).SelectedIndex = 0 Then
+                If Cmb_func_output(i + 2).SelectedIndex = 0 And Cmb_func_output(i + 1).SelectedIndex = 0 Then
                     Cmb_func_output(i + 2).Enabled = True      '---------------------------Button enable
                     Bt_set_output(i + 2).Enabled = True
                 End If

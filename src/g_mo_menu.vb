@@ -4,7 +4,7 @@ Module g_mo_menu
 
     'SAVE ALL PARAMETERS-------------------------------------------------------------------------------
     Public Function save_parameter() As Integer
-        On Error Resume Next
+        On Error GoTo save_error
 
         Dim mySaveFileDialog As New SaveFileDialog
         Dim i, j As Integer
@@ -45,12 +45,16 @@ Module g_mo_menu
             sw.Close()
 
         End If
+        Exit Function
 
+        ' A file that cannot be written is reported, not passed over.
+save_error:
+        MsgBox(Err.Description, MsgBoxStyle.Critical)
     End Function
 
     'OPEN---------------------------------------------------------------------------------------
     Public Function open_parameter() As Integer
-        On Error Resume Next
+        On Error GoTo open_error
 
         Dim lesen As New OpenFileDialog
         Dim i, j As Integer
@@ -69,12 +73,13 @@ Module g_mo_menu
             ' save_parameter must keep this line order.
             sr.ReadLine()
             sr.ReadLine()
-            ' The third line holds the device description written at save time; its third-to-last
-            ' character is read as the file version, so a description ending in "3.1" gives 3.
+            ' The third line holds the device description written at save time; its characters 19
+            ' to 21 are read as the file version, as fo_main reads the hardware version, so
+            ' "... HV3.1 T2" gives 3.1.
             str = sr.ReadLine()
 
             'Überprüfen ob File-Version OK --------------------------------------------------
-            If 3.0 <= CDbl(Left(Right(str, 3), 1)) Then
+            If 3.0 <= Val(Mid(str, 19, 3)) Then
 
                 ' Skips the blank line that separates the header from the output rows.
                 sr.ReadLine()
@@ -84,7 +89,7 @@ Module g_mo_menu
 
                     ' Each saved line ends with ';', so Split leaves an empty last element that
                     ' must not reach CInt.
-                    For j = 0 To UBound(string_array) - 2
+                    For j = 0 To UBound(string_array) - 1
                         ui_func_output(i, j) = CInt(string_array(j))
                     Next
                     ' Auch Combobox beschreiben
@@ -96,7 +101,7 @@ Module g_mo_menu
                     string_array = Split(sr.ReadLine, ";")
                     ui_sensor_ID(i) = string_array(0)
                     ' Element 0 is the sensor ID, so element j fills function column j - 1.
-                    For j = 1 To UBound(string_array) - 2
+                    For j = 1 To UBound(string_array) - 1
                         ui_func_sensor(i, j - 1) = CInt(string_array(j))
                     Next
                 Next
@@ -104,13 +109,19 @@ Module g_mo_menu
                 sr.Close()
 
             Else
+                sr.Close()
                 MsgBox(str_text(15), MsgBoxStyle.Information)
 
             End If
 
 
         End If
+        Exit Function
 
+        ' A value that cannot be read ends the loading and is reported.
+open_error:
+        If Not sr Is Nothing Then sr.Close()
+        MsgBox(Err.Description, MsgBoxStyle.Critical)
     End Function
 
 

@@ -1111,10 +1111,12 @@ Module g_mo_var
 
                 str_Cmb_func_output(60) = "Régulateur - PI chaud"
                 str_Cmb_func_output(61) = "Régulateur - PI froid"
+                str_Cmb_func_output(62) = "Régulateur - PI chaud/froid - ChangeOver"
                 str_Cmb_func_output(75) = "Régulateur - PI chaud/froid AO1/AO2 »"
                 str_Cmb_func_output(76) = "Régulateur - PI chaud/froid AO3/AO4 »"
                 str_Cmb_func_output(90) = "Régulateur - PI on-off chaud avec MLI/chronoproportionnel"
                 str_Cmb_func_output(91) = "Régulateur - PI on-off froid avec MLI/chronoproportionnel"
+                str_Cmb_func_output(92) = "Régulateur - PI on-off chaud/froid avec MLI/chronoproportionnel - ChangeOver"
                 str_Cmb_func_output(105) = "Régulateur - PI on-off chaud/froid avec MLI sur les sorties: DO1/DO2"
                 str_Cmb_func_output(106) = "Régulateur - PI on-off chaud/froid avec MLI sur les sorties: DO3/DO4"
 
@@ -1429,8 +1431,8 @@ Module g_mo_var
 
             ElseIf index = 6 Then
 
-                ' The French index 6 block writes slots 0, 1, 3, 5, 7, 11 and 12. Slot 13 is not
-                ' written here and keeps earlier text.
+                ' The French index 6 block writes slots 0, 1, 3, 5, 7, 11, 12 and 13, as the other
+                ' languages do.
                 str_sensor_parameter(0) = ""
                 str_sensor_parameter(1) = "Sur défaut sonde: sortie"
                 str_sensor_parameter(5) = "Temps d’action de l’intégrale [s]:"
@@ -1438,6 +1440,7 @@ Module g_mo_var
                 str_sensor_parameter(3) = "Sélection de l’octet de donnée:"
                 str_sensor_parameter(11) = "Valeur basse de commutation [Bit]:"
                 str_sensor_parameter(12) = "Valeur haute de commutation [Bit]:"
+                str_sensor_parameter(13) = "Commuter si la luminosité est inférieure à [lx]:"
 
             ElseIf index = 7 Then
 

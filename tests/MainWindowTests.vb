@@ -117,6 +117,26 @@ Public Class MainWindowTests
                    Assert.Equal(str_Cmb_func_output(75), Cmb_func_output(0).Text)
                    Assert.False(Cmb_func_output(1).Enabled)
                    Assert.False(Bt_set_output(1).Enabled)
+
+                   ' AO3 takes AO4; a plain function chosen on AO2 leaves AO4 taken.
+                   Cmb_func_output(2).Text = str_Cmb_func_output(76)
+                   Cmb_func_output(0).SelectedIndex = 0
+                   Cmb_func_output(1).Text = str_Cmb_func_output(1)
+                   Assert.False(Cmb_func_output(3).Enabled)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Start_in_French_offers_the_ChangeOver_controllers_of_a_T2_module()
+        Ui.Run(Sub()
+                   Threading.Thread.CurrentThread.CurrentUICulture = New Globalization.CultureInfo("fr-FR")
+                   Try
+                       Ui.StartMain()
+                       Assert.Contains(str_Cmb_func_output(62), Cmb_func_output(0).Items.Cast(Of String)())
+                       Assert.Contains(str_Cmb_func_output(92), Cmb_func_output(4).Items.Cast(Of String)())
+                   Finally
+                       Threading.Thread.CurrentThread.CurrentUICulture = New Globalization.CultureInfo("en-US")
+                   End Try
                End Sub)
     End Sub
 
@@ -158,6 +178,17 @@ Public Class MainWindowTests
                    Ui.Exchange("A61B9300" & "01" & "05" & New String("0"c, 46))
                    Ui.Exchange("A61692" & "00" & "07" & "AABBCCDD" & "01" & "01" & New String("0"c, 14) & "01" & New String("0"c, 10))
                    Forms.fo_main.Show()
+                   ui_func_output(7, 50) = 5
+                   ui_func_sensor(14, 50) = 6
+                   ' A place that cannot be written is reported.
+                   Dim message As String = Nothing
+                   Ui.ChooseFile("/proc/srcado-test.ado")
+                   Ui.WhenShown(Of Form)(Sub(f)
+                                             message = CStr(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f))
+                                             f.Close()
+                                         End Sub)
+                   Forms.fo_main.mnu_save.PerformClick()
+                   Assert.Contains("/proc/srcado-test.ado", message)
                    Ui.ChooseFile(file)
                    Forms.fo_main.mnu_save.PerformClick()
                    Dim lines() As String = IO.File.ReadAllLines(file)
@@ -169,20 +200,29 @@ Public Class MainWindowTests
                    Ui.Exchange("A6029500")
                    Ui.Exchange("A61B9300" & New String("0"c, 50))
                    Bt_main_conf(1).PerformClick()
+                   ui_func_output(7, 50) = 0
+                   ui_func_sensor(14, 50) = 0
                    Ui.ChooseFile(file)
                    Forms.fo_main.mnu_open.PerformClick()
                    Assert.Equal("Sensor - temperature", Cmb_func_output(0).Text)
+                   Assert.Equal(5, ui_func_output(7, 50))
+                   Assert.Equal(6, ui_func_sensor(14, 50))
                    Bt_main_conf(0).PerformClick()
                    Assert.StartsWith("A61B94000105", Ui.Exchange("A6029400"))
                    Assert.StartsWith("A6169600" & "07AABBCCDD0101", Ui.Exchange("A6029600"))
                End Sub)
     End Sub
 
-    <Fact>
-    Public Sub A_settings_file_of_another_version_is_refused()
+    ' A file of another version, typed module or not, and a file with a value that is no number are
+    ' refused with a message, before the value reaches the output.
+    <Theory>
+    <InlineData("SRC_ADO 4AO 4DO HV2.0", "1;5;", "Wrong version.")>
+    <InlineData("SRC_ADO 4AO 4DO HV2.0 T2", "1;5;", "Wrong version.")>
+    <InlineData("SRC_ADO 4AO 4DO HV3.1 T2", "x;5;", "Conversion from string ""x"" to type 'Integer' is not valid.")>
+    Public Sub A_settings_file_of_another_version_or_with_a_wrong_value_is_refused(ByVal description As String, ByVal output As String, ByVal expected As String)
         Ui.Run(Sub()
                    Dim file As String = IO.Path.Combine(IO.Path.GetTempPath(), "srcado-test-v2.ado")
-                   IO.File.WriteAllLines(file, {"01.01.2020", "FT1", "SRC_ADO 4AO 4DO HV2.0", "", "1;5;"})
+                   IO.File.WriteAllLines(file, {"01.01.2020", "FT1", description, "", output})
                    Ui.StartMain()
                    Dim message As String = Nothing
                    Ui.ChooseFile(file)
@@ -191,7 +231,7 @@ Public Class MainWindowTests
                                              f.Close()
                                          End Sub)
                    Forms.fo_main.mnu_open.PerformClick()
-                   Assert.Equal("Wrong version.", message)
+                   Assert.Equal(expected, message)
                    Assert.Equal(0, ui_func_output(0, 0))
                End Sub)
     End Sub

@@ -95,8 +95,9 @@ Public Class SensorTests
                    Ui.PowerOn()
                    Learned(4, "11223344", "01")
                    Learned(5, "55667788", "01", "02")
+                   Learned(6, "99AABBCC", "01")
                    Forms.fo_main.Show()
-                   Dim message As String = Nothing
+                   Dim message As String = Nothing, lost As String = Nothing
                    InSensorDialog(Sub(f)
                                       Ui.WhenShown(Of fo_delete)(Sub(d) d.OK_Button.PerformClick())
                                       Bt_delete_sensor(4).PerformClick()
@@ -108,11 +109,22 @@ Public Class SensorTests
                                                                     s.OK_Button.PerformClick()
                                                                 End Sub)
                                       Bt_delete_sensor(5).PerformClick()
+
+                                      ' Without the link nothing is read back, so the row keeps its sensor.
+                                      f_close_FTDI()
+                                      Ui.WhenShown(Of fo_delete)(Sub(d) d.OK_Button.PerformClick())
+                                      Ui.WhenShown(Of fo_state)(Sub(s)
+                                                                    lost = s.lb_state.Text
+                                                                    s.OK_Button.PerformClick()
+                                                                End Sub)
+                                      Bt_delete_sensor(6).PerformClick()
+                                      Assert.Equal("99AABBCC", Lb_sensorID(6).Text)
                                       f.Cancel_Button.PerformClick()
                                   End Sub)
                    Assert.Equal("FFFFFFFF", Ui.Exchange("A6029604").Substring(10, 8))
                    Assert.Equal("Sensor is allocated to an other output!", message)
                    Assert.Equal("55667788", Ui.Exchange("A6029605").Substring(10, 8))
+                   Assert.Equal("No communication! Please connect SRC-ADO!", lost)
                End Sub)
     End Sub
 
@@ -144,10 +156,13 @@ Public Class SensorTests
                    Forms.fo_main.Show()
                    Dim data As String = Nothing
                    Dim reset_shown As Boolean
+                   Dim replaced As Drawing.Image() = Nothing
                    InSensorDialog(Sub(f)
                                       Ui.WhenShown(Of fo_info)(Sub(i)
                                                                    Ui.Wait(400)
                                                                    data = String.Join(" ", i.lb_databyte.Take(4).Select(Function(l) l.Text))
+                                                                   replaced = {i.PictureBox1.Image, Bt_info_sensor(0).Image}
+                                                                   Ui.Wait(300)
                                                                    i.OK_Button.PerformClick()
                                                                End Sub)
                                       Bt_info_sensor(0).PerformClick()
@@ -161,6 +176,8 @@ Public Class SensorTests
                                       f.Cancel_Button.PerformClick()
                                   End Sub)
                    Assert.Equal("18 52 86 120", data)
+                   ' Each tick's images replace the last ones, which are disposed.
+                   Assert.All(replaced, Sub(image) Assert.ThrowsAny(Of ArgumentException)(Function() image.Width))
                    Assert.True(reset_shown)
                    Assert.EndsWith("00", Ui.Exchange("A602980B"))
                End Sub)
@@ -202,6 +219,7 @@ Public Class SensorTests
                                                 t.bt_cancel.PerformClick()
                                             End Sub)
                    Forms.fo_main.mnu_test.PerformClick()
+                   Assert.Same(Forms.fo_main.GroupBox1, Lbl_output(0).Parent)
                    Assert.Equal("A603990166", Ui.Exchange("A6029901"))
                    Assert.Equal("A603990601", Ui.Exchange("A6029906"))
                End Sub)
