@@ -183,10 +183,7 @@ Public Class MainWindowTests
                    ' A place that cannot be written is reported.
                    Dim message As String = Nothing
                    Ui.ChooseFile("/proc/srcado-test.ado")
-                   Ui.WhenShown(Of Form)(Sub(f)
-                                             message = CStr(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f))
-                                             f.Close()
-                                         End Sub)
+                   Ui.WhenMessageShown(Sub(text) message = text)
                    Forms.fo_main.mnu_save.PerformClick()
                    Assert.Contains("/proc/srcado-test.ado", message)
                    Ui.ChooseFile(file)
@@ -226,10 +223,7 @@ Public Class MainWindowTests
                    Ui.StartMain()
                    Dim message As String = Nothing
                    Ui.ChooseFile(file)
-                   Ui.WhenShown(Of Form)(Sub(f)
-                                             message = CStr(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f))
-                                             f.Close()
-                                         End Sub)
+                   Ui.WhenMessageShown(Sub(text) message = text)
                    Forms.fo_main.mnu_open.PerformClick()
                    Assert.Equal(expected, message)
                    Assert.Equal(0, ui_func_output(0, 0))

@@ -91,6 +91,15 @@ Module Ui
         timer.Start()
     End Sub
 
+    ' Hands the text of the message box that the code under test shows (Mono's MessageBox form) to
+    ' take, and closes the box.
+    Public Sub WhenMessageShown(ByVal take As Action(Of String))
+        WhenShown(Of Form)(Sub(f)
+                               take(CStr(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)))
+                               f.Close()
+                           End Sub)
+    End Sub
+
     ' Chooses the file in the file dialog that the code under test opens (Mono's dialog form).
     Public Sub ChooseFile(ByVal path As String)
         WhenShown(Of Form)(Sub(f)
