@@ -22,7 +22,7 @@ Public Class fo_monitor
         Dim Index_Main As Integer
         ''SENSOR TAB
         For Index_Main = 0 To 7
-            GroupBox1.Controls.Remove(LB_sensor(Index_Main))
+            GroupBox1.Controls.Remove(Lb_sensor(Index_Main))
         Next
 
         Dim Index2 As Integer
@@ -35,8 +35,8 @@ Public Class fo_monitor
             GroupBox1.Controls.Remove(Cmb_typ_sensor(Index_Main))
             GroupBox1.Controls.Remove(Lb_sensorID(Index_Main))
             GroupBox1.Controls.Remove(Bt_info_sensor(Index_Main))
-            GroupBox1.Controls.Remove(LB_sensor(Index_Main))
-            GroupBox1.Controls.Remove(LB_sensor(Index_Main))
+            GroupBox1.Controls.Remove(Lb_sensor(Index_Main))
+            GroupBox1.Controls.Remove(Lb_sensor(Index_Main))
         Next
 
         Dim index_sensor As Integer
@@ -70,7 +70,7 @@ Public Class fo_monitor
         f_window_sensor_lbl(0)
         Dim Index_Main As Integer
         For Index_Main = 0 To 7
-            GroupBox1.Controls.Add(LB_sensor(Index_Main))
+            GroupBox1.Controls.Add(Lb_sensor(Index_Main))
         Next
         Dim Index2 As Integer
         For Index_Main = 0 To 14

@@ -350,15 +350,15 @@ Module g_mo_func_output_sensor
         Bt_info_sensor(index).AutoSize = True
         AddHandler Bt_info_sensor(index).Click, AddressOf GroupBoxBt_info_sensor_Click
 
-        ' g_ui_data_failure values 0, 1 and 3 pick the info image; any other value leaves the
+        ' g_ui_Data_failure values 0, 1 and 3 pick the info image; any other value leaves the
         ' button without one.
-        If g_ui_data_failure(index) = 0 Then
+        If g_ui_Data_failure(index) = 0 Then
 
             Bt_info_sensor(index).Image = New Bitmap(My.Resources.info2)
-        ElseIf g_ui_data_failure(index) = 1 Then
+        ElseIf g_ui_Data_failure(index) = 1 Then
 
             Bt_info_sensor(index).Image = New Bitmap(My.Resources.info3)
-        ElseIf g_ui_data_failure(index) = 3 Then
+        ElseIf g_ui_Data_failure(index) = 3 Then
 
             Bt_info_sensor(index).Image = New Bitmap(My.Resources.info4)
         End If
