@@ -10,7 +10,7 @@ Public Class fo_monitor
     ''' <summary>
     ''' Channel to poll on the next tick, 0 to 14.
     ''' </summary>
-    Friend Flag_read As Integer
+    Friend read_channel As Integer
 
     Private Sub fo_Monitor_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         On Error Resume Next
@@ -156,11 +156,11 @@ Public Class fo_monitor
 
     Private Sub GroupBoxNUUPDO_scale_sensor_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
         Dim i As Integer
-        Dim NumerixUpDoubleLine As NumericUpDown
-        NumerixUpDoubleLine = DirectCast(sender, NumericUpDown)
+        Dim sender_ui As NumericUpDown
+        sender_ui = DirectCast(sender, NumericUpDown)
         ' The control's Name holds its index into NUUPDO_scale_sensor, so Name must stay numeric
         ' and match the slot the control was stored in.
-        i = CType(NumerixUpDoubleLine.Name, Integer)
+        i = CType(sender_ui.Name, Integer)
         On Error Resume Next
         With NUUPDO_scale_sensor(i)
             ' Clamps the value, then rewrites Text so the box shows the value actually kept.
@@ -194,7 +194,7 @@ Public Class fo_monitor
 
     Public Function f_read_sensor() As Integer
         On Error Resume Next
-        Dim Index_Main As Integer = Flag_read
+        Dim Index_Main As Integer = read_channel
         Dim Index2 As Integer
         f_read_sensor_data(Index_Main)
         For Index2 = 0 To 3
@@ -205,10 +205,10 @@ Public Class fo_monitor
         Next
         ' One channel is polled per tick and the index wraps after 14, so with the 200 ms interval
         ' each channel is refreshed once every 3 s.
-        If Flag_read < 14 Then
-            Flag_read = Flag_read + 1
+        If read_channel < 14 Then
+            read_channel = read_channel + 1
         Else
-            Flag_read = 0
+            read_channel = 0
         End If
     End Function
 

@@ -267,16 +267,15 @@ Module g_mo_func_main
     Private Sub GroupBoxCmb_func_output_Selected(ByVal sender As System.Object, ByVal e As EventArgs)
         Dim i As Integer
         Dim Cmb_sender As ComboBox = CType(sender, ComboBox)    'Index des gesendeten Objects auslesen
-        Dim Button As ComboBox = CType(sender, ComboBox)    'Index des gesendeten Objects auslesen
         i = CType(Cmb_sender.Name, Integer)
         On Error Resume Next
 
         ' These functions also take over the next output, and entry 112 the one after it as well.
         ' Each is only added to outputs 0, 2, 4 or 6, so i+1 and i+2 stay within the arrays.
-        If Button.Text = str_Cmb_func_output(75) Or Button.Text = str_Cmb_func_output(76) Or Button.Text = str_Cmb_func_output(105) Or _
-        Button.Text = str_Cmb_func_output(106) Or Button.Text = str_Cmb_func_output(111) Or Button.Text = str_Cmb_func_output(112) Or _
-        Button.Text = str_Cmb_func_output(135) Or Button.Text = str_Cmb_func_output(136) Or Button.Text = str_Cmb_func_output(200) Or _
-        Button.Text = str_Cmb_func_output(201) Then
+        If Cmb_sender.Text = str_Cmb_func_output(75) Or Cmb_sender.Text = str_Cmb_func_output(76) Or Cmb_sender.Text = str_Cmb_func_output(105) Or _
+        Cmb_sender.Text = str_Cmb_func_output(106) Or Cmb_sender.Text = str_Cmb_func_output(111) Or Cmb_sender.Text = str_Cmb_func_output(112) Or _
+        Cmb_sender.Text = str_Cmb_func_output(135) Or Cmb_sender.Text = str_Cmb_func_output(136) Or Cmb_sender.Text = str_Cmb_func_output(200) Or _
+        Cmb_sender.Text = str_Cmb_func_output(201) Then
             ' The neighbour is only taken when it is on entry 0. Otherwise the choice is refused
             ' and undone.
             If Cmb_func_output(i + 1).SelectedIndex = 0 Then
@@ -292,7 +291,7 @@ Module g_mo_func_main
                 Cmb_func_output(i).SelectedIndex = 0          '-----------Eingestellte Funktion löschen
                 Exit Sub
             End If
-            If Button.Text = str_Cmb_func_output(112) Then
+            If Cmb_sender.Text = str_Cmb_func_output(112) Then
                 If Cmb_func_output(i + 2).SelectedIndex = 0 Then
                     Cmb_func_output(i + 2).Enabled = False      '---------------------------Button disable
                     Bt_set_output(i + 2).Enabled = False

@@ -192,12 +192,12 @@ Public Class SensorTests
                    Forms.fo_main.Show()
                    Dim raw As String = Nothing, scaled As String = Nothing
                    Ui.WhenShown(Of fo_monitor)(Sub(m)
-                                                   m.Flag_read = 0
+                                                   m.read_channel = 0
                                                    m.f_read_sensor()
                                                    raw = String.Join(" ", Enumerable.Range(0, 4).Select(Function(k) m.Lb_data_byte(0, k).Text))
                                                    m.NUUPDO_scale_sensor(0).Value = -100
                                                    m.NUUPDO_scale_sensor(1).Value = 100
-                                                   m.Flag_read = 0
+                                                   m.read_channel = 0
                                                    m.f_read_sensor()
                                                    scaled = m.Lb_data_byte(0, 0).Text
                                                    m.OK_Button.PerformClick()
