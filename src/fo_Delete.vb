@@ -27,14 +27,14 @@ Public Class fo_delete
 
         ui_buffer_usb_tx = DELETE_SENSOR
         ' The leading 0 gives indices below 16 a two-digit hex field, e.g. 5 becomes 05.
-        ui_buffer_usb_tx = ui_buffer_usb_tx & "0" & Hex(g_ui_sensor_sel).ToString
+        ui_buffer_usb_tx = ui_buffer_usb_tx & "0" & Hex(g_ui_sensor_sel)
 
         ' Prefix A6 plus the byte count in hex; below 16 characters the count has one digit, so a
         ' 0 pads it, e.g. 12 characters give A606.
         If (Len(ui_buffer_usb_tx) < 16) Then
-            ui_buffer_usb_tx = "A60" & Hex(Len(ui_buffer_usb_tx) / 2).ToString & ui_buffer_usb_tx
+            ui_buffer_usb_tx = "A60" & Hex(Len(ui_buffer_usb_tx) / 2) & ui_buffer_usb_tx
         Else
-            ui_buffer_usb_tx = "A6" & Hex(Len(ui_buffer_usb_tx) / 2).ToString & ui_buffer_usb_tx
+            ui_buffer_usb_tx = "A6" & Hex(Len(ui_buffer_usb_tx) / 2) & ui_buffer_usb_tx
         End If
 
         fo_main.f_USB_TX()
@@ -42,12 +42,12 @@ Public Class fo_delete
 
         ' Sent after the delete so the reply reflects the sensor's new state.
         ui_buffer_usb_tx = READ_SENSOR
-        ui_buffer_usb_tx = ui_buffer_usb_tx & "0" & Hex(g_ui_sensor_sel).ToString
+        ui_buffer_usb_tx = ui_buffer_usb_tx & "0" & Hex(g_ui_sensor_sel)
 
         If (Len(ui_buffer_usb_tx) < 16) Then
-            ui_buffer_usb_tx = "A60" & Hex(Len(ui_buffer_usb_tx) / 2).ToString & ui_buffer_usb_tx
+            ui_buffer_usb_tx = "A60" & Hex(Len(ui_buffer_usb_tx) / 2) & ui_buffer_usb_tx
         Else
-            ui_buffer_usb_tx = "A6" & Hex(Len(ui_buffer_usb_tx) / 2).ToString & ui_buffer_usb_tx
+            ui_buffer_usb_tx = "A6" & Hex(Len(ui_buffer_usb_tx) / 2) & ui_buffer_usb_tx
         End If
 
         fo_main.f_USB_TX()

@@ -773,8 +773,8 @@ Public Class fo_sensor
             ' the current output type and is neither 0 nor 255. That stored function is in column
             ' output index + 6, so output 0 uses column 6.
             If g_mo_var.g_ui_output_sel = g_mo_var.ui_func_sensor(Index, g_mo_var.g_ui_output_index + 6) And _
-                (False = (0 = g_mo_var.ui_func_sensor(Index, g_mo_var.g_ui_output_index + 6))) And _
-                (False = (255 = g_mo_var.ui_func_sensor(Index, g_mo_var.g_ui_output_index + 6))) Then
+                (0 <> g_mo_var.ui_func_sensor(Index, g_mo_var.g_ui_output_index + 6)) And _
+                (255 <> g_mo_var.ui_func_sensor(Index, g_mo_var.g_ui_output_index + 6)) Then
                 g_mo_func_output_sensor.Cb_func_sensor(Index).Checked = True
             Else
                 g_mo_func_output_sensor.Cb_func_sensor(Index).Checked = False

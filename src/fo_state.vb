@@ -93,9 +93,9 @@ Public Class fo_state
                 ' The length byte counts payload bytes, Len / 2. For a 6-character payload the
                 ' frame starts "A603".
                 If 16 > Len(ui_buffer_usb_tx) Then
-                    ui_buffer_usb_tx = "A60" & Hex(Len(ui_buffer_usb_tx) / 2).ToString & ui_buffer_usb_tx
+                    ui_buffer_usb_tx = "A60" & Hex(Len(ui_buffer_usb_tx) / 2) & ui_buffer_usb_tx
                 Else
-                    ui_buffer_usb_tx = "A6" & Hex(Len(ui_buffer_usb_tx) / 2).ToString & ui_buffer_usb_tx
+                    ui_buffer_usb_tx = "A6" & Hex(Len(ui_buffer_usb_tx) / 2) & ui_buffer_usb_tx
                 End If
                 SRC_ADO_V3.fo_main.f_USB_TX()
 
@@ -148,9 +148,9 @@ Public Class fo_state
                 ui_buffer_usb_tx = ui_buffer_usb_tx & hex_index
 
                 If 16 > Len(ui_buffer_usb_tx) Then
-                    ui_buffer_usb_tx = "A60" & Hex(Len(ui_buffer_usb_tx) / 2).ToString & ui_buffer_usb_tx
+                    ui_buffer_usb_tx = "A60" & Hex(Len(ui_buffer_usb_tx) / 2) & ui_buffer_usb_tx
                 Else
-                    ui_buffer_usb_tx = "A6" & Hex(Len(ui_buffer_usb_tx) / 2).ToString & ui_buffer_usb_tx
+                    ui_buffer_usb_tx = "A6" & Hex(Len(ui_buffer_usb_tx) / 2) & ui_buffer_usb_tx
                 End If
                 SRC_ADO_V3.fo_main.f_USB_TX()
 
@@ -251,21 +251,21 @@ Public Class fo_state
                     End If
 
                     ui_buffer_usb_tx = LEARN_MANUEL
-                    ui_buffer_usb_tx = ui_buffer_usb_tx & "0" & Hex(index).ToString
+                    ui_buffer_usb_tx = ui_buffer_usb_tx & "0" & Hex(index)
                     ii = 0
                     Do While ii <= 19
                         If ui_func_sensor(index, ii) < 16 Then
-                            ui_buffer_usb_tx = ui_buffer_usb_tx & "0" & Hex(ui_func_sensor(index, ii)).ToString
+                            ui_buffer_usb_tx = ui_buffer_usb_tx & "0" & Hex(ui_func_sensor(index, ii))
                         Else
-                            ui_buffer_usb_tx = ui_buffer_usb_tx & Hex(ui_func_sensor(index, ii)).ToString
+                            ui_buffer_usb_tx = ui_buffer_usb_tx & Hex(ui_func_sensor(index, ii))
                         End If
                         ii = ii + 1
                     Loop
 
                     If 16 > Len(ui_buffer_usb_tx) Then
-                        ui_buffer_usb_tx = "A60" & Hex(Len(ui_buffer_usb_tx) / 2).ToString & ui_buffer_usb_tx
+                        ui_buffer_usb_tx = "A60" & Hex(Len(ui_buffer_usb_tx) / 2) & ui_buffer_usb_tx
                     Else
-                        ui_buffer_usb_tx = "A6" & Hex(Len(ui_buffer_usb_tx) / 2).ToString & ui_buffer_usb_tx
+                        ui_buffer_usb_tx = "A6" & Hex(Len(ui_buffer_usb_tx) / 2) & ui_buffer_usb_tx
                     End If
 
                     ' 24 Byte

@@ -116,11 +116,11 @@ Public Class fo_test
 
         ' Scale 0..10 to one byte 0..255 as two hex digits, zero-padded below &H10. Examples: 0.5
         ' * 25.5 = 12.75, sent as "0D"; 4.0 gives 102, "66"; 10 gives 255, "FF".
-        If Convert.ToDouble(NUUPDO_analog(ni_index).Value) * 25.5 < &H10 Then
+        If NUUPDO_analog(ni_index).Value * 25.5 < &H10 Then
             ' Channel digit is index * 2 + 1, so AO1 to AO4 send 1, 3, 5, 7.
-            g_mo_var.ui_buffer_usb_tx = "A60497020" & (ni_index * 2 + 1).ToString & "0" & Hex$(Convert.ToDouble(NUUPDO_analog(ni_index).Value) * 25.5)
+            g_mo_var.ui_buffer_usb_tx = "A60497020" & (ni_index * 2 + 1).ToString & "0" & Hex$(NUUPDO_analog(ni_index).Value * 25.5)
         Else
-            g_mo_var.ui_buffer_usb_tx = "A60497020" & (ni_index * 2 + 1).ToString & Hex$(Convert.ToDouble(NUUPDO_analog(ni_index).Value) * 25.5)
+            g_mo_var.ui_buffer_usb_tx = "A60497020" & (ni_index * 2 + 1).ToString & Hex$(NUUPDO_analog(ni_index).Value * 25.5)
         End If
         Call fo_main.f_USB_TX()
     End Sub

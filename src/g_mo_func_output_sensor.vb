@@ -293,7 +293,7 @@ Module g_mo_func_output_sensor
         Lb_channel(index) = New Label
         Lb_channel(index).Name = CStr(index)
         ' Channels are shown 1-based, so index 0 appears as 1.
-        Lb_channel(index).Text = CStr(CDbl(index.ToString) + 1)
+        Lb_channel(index).Text = CStr(index + 1)
         ' Rows are 27 pixels apart starting at y = 50, so index 3 lands at y = 131. The label sits
         ' 2 pixels lower to line up with the combo box text.
         Lb_channel(index).Location = New Point(15, 52 + (index * 27))
@@ -872,7 +872,7 @@ end_:
 
                 ' Outputs 0 to 3 are matched against entries 0 to 89 only, and outputs 4 and up
                 ' against 90 to 255. The first entry whose text equals the combo box text wins.
-                If CBool(g_mo_func_main.Cmb_func_output(Index).Text = str_Cmb_func_output(index_ui)) = True Then
+                If g_mo_func_main.Cmb_func_output(Index).Text = str_Cmb_func_output(index_ui) Then
 
                     Return index_ui
 
@@ -882,7 +882,7 @@ end_:
 
             For index_ui = 90 To 255
 
-                If CBool(g_mo_func_main.Cmb_func_output(Index).Text = str_Cmb_func_output(index_ui)) = True Then
+                If g_mo_func_main.Cmb_func_output(Index).Text = str_Cmb_func_output(index_ui) Then
 
                     Return index_ui
 
@@ -904,7 +904,7 @@ end_:
 
         For index_cnt = 0 To 255
 
-            If CBool(Cmb_typ_sensor(Index).Text = str_cmb_device(index_cnt)) = True Then
+            If Cmb_typ_sensor(Index).Text = str_cmb_device(index_cnt) Then
 
                 ' Column 14 is written for every match, including positions not listed below, such
                 ' as 100. For those, columns 0 and 5 stay unchanged and the search goes on, so the
