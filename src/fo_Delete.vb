@@ -1,5 +1,3 @@
-Imports System.Convert
-
 Public Class fo_delete
 
     ''' <summary>

@@ -348,7 +348,7 @@ Public Class fo_digital
         ' Clears slots 0 to 20 first. Fields this call does not write, such as 7 and 8 without
         ' "3.1" or 3 without function 151, end up as 0.
         For index = 0 To 20
-            ui_func_output(g_ui_output_index, index) = 0000
+            ui_func_output(g_ui_output_index, index) = 0
         Next
 
 

@@ -120,17 +120,6 @@ Public Class fo_fan
         Next j
         i = 10
         ui_func_output(g_ui_output_index, i) = NUUPDO_parameter_sensor(i).Value
-        i = 11
-        i = 12
-        i = 13
-        i = 15
-        i = 16
-        i = 17
-        i = 18
-        i = 19
-        i = 20
-        i = 21
-        i = 22
     End Function
 
     Function f_para_output_tab() As Integer

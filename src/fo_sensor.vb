@@ -276,7 +276,7 @@ Public Class fo_sensor
             g_mo_var.ui_func_output(g_mo_var.g_ui_output_index, Index) = (g_mo_func_output_sensor.Cmb_parameter_output(Index).SelectedIndex - 1) * 25.5
         End If
 
-        Dim judge As Integer = g_mo_func_output_sensor.f_sensor_selected(g_mo_var.g_ui_sensor_sel)
+        g_mo_func_output_sensor.f_sensor_selected(g_mo_var.g_ui_sensor_sel)
         If 1 = g_mo_var.g_ui_output_sel Then
             Index = 2 ' Immer Datenausgabe
             g_mo_var.ui_func_output(g_mo_var.g_ui_output_index, Index) = 0 '100%
@@ -413,17 +413,13 @@ Public Class fo_sensor
             Index = 10
             g_mo_var.ui_func_output(g_mo_var.g_ui_output_index, Index) = 255 / (Math.Abs(g_mo_func_output_sensor.NUUPDO_parameter_sensor(12).Value - g_mo_func_output_sensor.NUUPDO_parameter_sensor(11).Value)) * (g_mo_func_output_sensor.NUUPDO_parameter_sensor(14).Value - g_mo_func_output_sensor.NUUPDO_parameter_sensor(11).Value)
             ' Rollo stores fields 11 to 14 as high and low byte pairs in slots 11 to 18, in field
-            ' order. For example, 1000 becomes 3 (1000 >> 8) and 232 (1000 And 255). The Index
-            ' assignments in between do not affect which slots are written.
+            ' order. For example, 1000 becomes 3 (1000 >> 8) and 232 (1000 And 255).
             g_mo_var.ui_func_output(g_mo_var.g_ui_output_index, 11) = g_mo_func_output_sensor.NUUPDO_parameter_sensor(11).Value >> 8
             g_mo_var.ui_func_output(g_mo_var.g_ui_output_index, 12) = g_mo_func_output_sensor.NUUPDO_parameter_sensor(11).Value And 255
-            Index = 12
             g_mo_var.ui_func_output(g_mo_var.g_ui_output_index, 13) = g_mo_func_output_sensor.NUUPDO_parameter_sensor(12).Value >> 8
             g_mo_var.ui_func_output(g_mo_var.g_ui_output_index, 14) = g_mo_func_output_sensor.NUUPDO_parameter_sensor(12).Value And 255
-            Index = 13
             g_mo_var.ui_func_output(g_mo_var.g_ui_output_index, 15) = g_mo_func_output_sensor.NUUPDO_parameter_sensor(13).Value >> 8
             g_mo_var.ui_func_output(g_mo_var.g_ui_output_index, 16) = g_mo_func_output_sensor.NUUPDO_parameter_sensor(13).Value And 255
-            Index = 14
             g_mo_var.ui_func_output(g_mo_var.g_ui_output_index, 17) = g_mo_func_output_sensor.NUUPDO_parameter_sensor(14).Value >> 8
             g_mo_var.ui_func_output(g_mo_var.g_ui_output_index, 18) = g_mo_func_output_sensor.NUUPDO_parameter_sensor(14).Value And 255
 
@@ -788,7 +784,7 @@ Public Class fo_sensor
     ''' ID and type, and which buttons are usable.
     ''' </summary>
     Public Function f_set_sensor(ByVal Index As Integer) As Integer
-        Dim Index2, Index3, Index4 As Integer
+        Dim Index2 As Integer
         On Error Resume Next
 
         If 1 = g_mo_var.g_ui_output_sel Then

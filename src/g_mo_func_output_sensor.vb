@@ -459,8 +459,6 @@ Module g_mo_func_output_sensor
         Dim index_ui As Integer
         Dim index_cnt As Integer
         Dim rc_Loop As Integer
-        ' rc_Loop keeps this value when no other output uses the sensor.
-        Const index_sw1 As Integer = 0
 
         sender_ui = DirectCast(sender, Button)
         index_ui = CInt(sender_ui.Name)
@@ -480,7 +478,7 @@ Module g_mo_func_output_sensor
 
         ' Deletion is offered only when no other output uses the sensor; otherwise the state
         ' dialog opens with state index 9.
-        If rc_Loop = index_sw1 Then
+        If rc_Loop = 0 Then
 
             g_ui_sensor_sel = index_ui
             fo_delete.ShowDialog()
