@@ -72,8 +72,6 @@ Public Class fo_digital
             GroupBox2.Controls.Remove(Bt_info_sensor(i))
             GroupBox2.Controls.Remove(Lb_sensor(i))
 
-            GroupBox2.Controls.Remove(Lb_sensor(i))
-
         Next
 
         Dim indexoutput As Integer
@@ -547,8 +545,6 @@ Public Class fo_digital
             ' With "3.1" firmware, types 150 and 151 become assignable again.
             If "3.1" = Mid(FT_EEPROM_Description, 19, 3) Then
                 If index_typ_device = 150 Or index_typ_device = 151 Then
-                    Cb_func_sensor(Index).Enabled = True
-
                     Cb_func_sensor(Index).Enabled = True
 
                 End If

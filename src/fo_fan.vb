@@ -51,7 +51,6 @@ Public Class fo_fan
             Me.GroupBox1.Controls.Remove(Lb_sensorID(i))
             Me.GroupBox1.Controls.Remove(Bt_info_sensor(i))
             Me.GroupBox1.Controls.Remove(Lb_sensor(i))
-            Me.GroupBox1.Controls.Remove(Lb_sensor(i))
         Next i
     End Sub
 

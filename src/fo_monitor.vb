@@ -36,7 +36,6 @@ Public Class fo_monitor
             GroupBox1.Controls.Remove(Lb_sensorID(Index_Main))
             GroupBox1.Controls.Remove(Bt_info_sensor(Index_Main))
             GroupBox1.Controls.Remove(Lb_sensor(Index_Main))
-            GroupBox1.Controls.Remove(Lb_sensor(Index_Main))
         Next
 
         Dim index_sensor As Integer

@@ -94,7 +94,6 @@ Public Class fo_sensor
             GroupBox2.Controls.Remove(g_mo_func_output_sensor.Lb_sensorID(Index))
             GroupBox2.Controls.Remove(g_mo_func_output_sensor.Bt_info_sensor(Index))
             GroupBox2.Controls.Remove(g_mo_func_output_sensor.Lb_sensor(Index))
-            GroupBox2.Controls.Remove(g_mo_func_output_sensor.Lb_sensor(Index))
         Next
 
         ' The controls removed for each output type must cover every shared control placed on this

@@ -70,7 +70,6 @@ Public Class fo_thermostat
             GroupBox1.Controls.Remove(Lb_sensorID(i))
             GroupBox1.Controls.Remove(Bt_info_sensor(i))
             GroupBox1.Controls.Remove(Lb_sensor(i))
-            GroupBox1.Controls.Remove(Lb_sensor(i))
         Next i
 
         i = 1
@@ -1176,9 +1175,9 @@ Public Class fo_thermostat
             ' 0 and 255 count as unassigned. A sensor is pre-ticked only when that code equals the
             ' current g_ui_output_sel.
             If g_ui_output_sel = (ui_func_sensor(i, g_ui_output_index + 6)) And Not (0 = ui_func_sensor(i, g_ui_output_index + 6)) And Not (255 = ui_func_sensor(i, g_ui_output_index + 6)) Then
-                Cb_func_sensor(i).Checked = 1
+                Cb_func_sensor(i).Checked = True
             Else
-                Cb_func_sensor(i).Checked = 0
+                Cb_func_sensor(i).Checked = False
             End If
         Next i
 
@@ -1236,45 +1235,44 @@ Public Class fo_thermostat
 
         ' Once a device other than entry 0 is shown, the type cannot be changed here.
         If Cmb_typ_sensor(Index).Text <> str_cmb_device(0) Then
-            Cmb_typ_sensor(Index).Enabled = 0
+            Cmb_typ_sensor(Index).Enabled = False
             Cmb_typ_sensor(Index).BackColor = Color.White
         End If
         ' These checks run in order and later ones win. Codes above 149, and code 122, disable the
         ' function box, except 0, 156, 200 and 255. On a "3.1" description, 150 and 151 are
         ' enabled again. Code 95 is always disabled.
         If (Dev > 149 Or Dev = 122) And Dev <> 200 And Dev <> 156 And Dev <> 255 And Dev <> 0 Then
-            Cb_func_sensor(Index).Enabled = 0
+            Cb_func_sensor(Index).Enabled = False
         End If
         If "3.1" = Mid(FT_EEPROM_Description, 19, 3) Then
             If Dev = 150 Or Dev = 151 Then
-                Cb_func_sensor(Index).Enabled = 1
-                Cb_func_sensor(Index).Enabled = 1
+                Cb_func_sensor(Index).Enabled = True
             End If
         End If
         If Dev = 95 Then
-            Cb_func_sensor(Index).Enabled = 0
+            Cb_func_sensor(Index).Enabled = False
         End If
 
         ' "FFFFFFFF" is a free slot that can be learned. Nothing is a slot with no actions at all.
         ' Any other ID is a learned sensor that can be deleted or inspected.
         If ui_sensor_ID(Index) = "FFFFFFFF" Then
             'Learn Button active
-            Bt_learn_sensor(Index).Enabled = 1
+            Bt_learn_sensor(Index).Enabled = True
             'delete Button inactive
-            Bt_delete_sensor(Index).Enabled = 0
+            Bt_delete_sensor(Index).Enabled = False
             'Info Button inactive
-            Bt_info_sensor(Index).Enabled = 0
+            Bt_info_sensor(Index).Enabled = False
         ElseIf ui_sensor_ID(Index) = Nothing Then
-            Bt_learn_sensor(Index).Enabled = 0
-            Bt_delete_sensor(Index).Enabled = 0
-            Bt_info_sensor(Index).Enabled = 0
+            Bt_learn_sensor(Index).Enabled = False
+            Bt_delete_sensor(Index).Enabled = False
+            Bt_info_sensor(Index).Enabled = False
         Else
             'Learn Button inactive
-            Bt_learn_sensor(Index).Enabled = 0
+            Bt_learn_sensor(Index).Enabled = False
             'delete Button active
-            Bt_delete_sensor(Index).Enabled = 1
+            Bt_delete_sensor(Index).Enabled = True
             'Info Button active
-            Bt_info_sensor(Index).Enabled = 1
+            Bt_info_sensor(Index).Enabled = True
         End If
 
     End Function
