@@ -23,7 +23,7 @@ Public Class fo_state
             SRC_ADO_V3.fo_main.Timer1.Enabled = False
             ' Same frame layout as the read requests: header A6, length byte 01, then one payload
             ' byte.
-            ui_buffer_usb_tx = "A6019C"
+            ui_buffer_usb_tx = "A601" & NOTHING_TO_DO
             fo_main.f_USB_TX()
         End If
         Me.DialogResult = Windows.Forms.DialogResult.Cancel

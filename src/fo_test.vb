@@ -118,9 +118,9 @@ Public Class fo_test
         ' * 25.5 = 12.75, sent as "0D"; 4.0 gives 102, "66"; 10 gives 255, "FF".
         If NUUPDO_analog(ni_index).Value * 25.5 < &H10 Then
             ' Channel digit is index * 2 + 1, so AO1 to AO4 send 1, 3, 5, 7.
-            g_mo_var.ui_buffer_usb_tx = "A60497020" & (ni_index * 2 + 1).ToString & "0" & Hex$(NUUPDO_analog(ni_index).Value * 25.5)
+            g_mo_var.ui_buffer_usb_tx = "A604" & g_mo_var.TEST_OUTPUT & "020" & (ni_index * 2 + 1).ToString & "0" & Hex$(NUUPDO_analog(ni_index).Value * 25.5)
         Else
-            g_mo_var.ui_buffer_usb_tx = "A60497020" & (ni_index * 2 + 1).ToString & Hex$(NUUPDO_analog(ni_index).Value * 25.5)
+            g_mo_var.ui_buffer_usb_tx = "A604" & g_mo_var.TEST_OUTPUT & "020" & (ni_index * 2 + 1).ToString & Hex$(NUUPDO_analog(ni_index).Value * 25.5)
         End If
         Call fo_main.f_USB_TX()
     End Sub
@@ -131,7 +131,7 @@ Public Class fo_test
             ni_index = .Name
         End With
         ' Relay on sends "00" after the relay index (0..3).
-        g_mo_var.ui_buffer_usb_tx = "A60497010" & ni_index.ToString & "00"
+        g_mo_var.ui_buffer_usb_tx = "A604" & g_mo_var.TEST_OUTPUT & "010" & ni_index.ToString & "00"
         Call fo_main.f_USB_TX()
     End Sub
     Private Sub GroupBox2Bt_set_relais_off(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -141,12 +141,12 @@ Public Class fo_test
             ni_index = .Name
         End With
         ' Relay off sends "01" after the relay index.
-        g_mo_var.ui_buffer_usb_tx = "A60497010" & ni_index.ToString & "01"
+        g_mo_var.ui_buffer_usb_tx = "A604" & g_mo_var.TEST_OUTPUT & "010" & ni_index.ToString & "01"
         Call fo_main.f_USB_TX()
     End Sub
     Private Sub bt_cancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bt_cancel.Click
         'help command
-        g_mo_var.ui_buffer_usb_tx = "A6019C"
+        g_mo_var.ui_buffer_usb_tx = "A601" & g_mo_var.NOTHING_TO_DO
         Call fo_main.f_USB_TX()
         Me.Close()
     End Sub
