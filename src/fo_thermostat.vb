@@ -927,7 +927,6 @@ Public Class fo_thermostat
         Next i
 
         'Linkage
-        '“NUua 8t Linkage
         i = 0
         ' Byte 0 tags the record with the output code. f_para_output_tab uses the stored bytes
         ' only when this tag equals g_ui_output_sel; otherwise it shows defaults.
