@@ -237,7 +237,7 @@ Public Class fo_thermostat
         f_window_parameter(i)
         NUUPDO_parameter_sensor(i).Location = New Point(15 + 185, 25 * 0 + 25)
         NUUPDO_parameter_sensor(i).Minimum = -125
-        NUUPDO_parameter_sensor(i).Maximum = 125
+        NUUPDO_parameter_sensor(i).Maximum = 124
         NUUPDO_parameter_sensor(i).Increment = 1
         NUUPDO_parameter_sensor(i).DecimalPlaces = 0
         If ui_func_output(g_ui_output_index, 0) = g_ui_output_sel Then

@@ -91,6 +91,25 @@ Public Class OutputDialogTests
                End Sub)
     End Sub
 
+    ' In the controller dialog the upper measuring limit stays above the lower one: a typed lower
+    ' limit of 125 ends at 124 and pushes the upper limit to 125.
+    <Fact>
+    Public Sub Controller_upper_limit_stays_above_the_lower_limit()
+        Ui.Run(Sub()
+                   Ui.StartMain()
+                   Dim shown As String = Nothing
+                   InDialog(Of fo_thermostat)(0, 60, Sub(f)
+                                                         NUUPDO_parameter_sensor(11).Value = 30
+                                                         NUUPDO_parameter_sensor(10).Text = "125"
+                                                         GetType(UpDownBase).GetProperty("UserEdit", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(NUUPDO_parameter_sensor(10), True)
+                                                         GetType(Control).GetMethod("OnValidating", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(NUUPDO_parameter_sensor(10), {New ComponentModel.CancelEventArgs()})
+                                                         shown = ReadControls(f, "n10 n11")
+                                                         f.Close()
+                                                     End Sub)
+                   Assert.Equal("n10=124 n11=125", shown)
+               End Sub)
+    End Sub
+
     <Fact>
     Public Sub Apply_sends_the_output_and_Cancel_discards()
         Ui.Run(Sub()
